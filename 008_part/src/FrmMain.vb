@@ -47,6 +47,8 @@ Public Class FrmMain
 
         'Solo si Width es mayor que cero
         If Width > 0 Then
+            Me.StartPosition = FormStartPosition.Manual
+            Me.AutoScale = False
             Me.Top = Top
             Me.Left = Left
             Me.Size = New Size(Width, Height)

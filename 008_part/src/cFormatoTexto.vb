@@ -79,6 +79,10 @@ Public Class cFormatoTexto
         'leer informacion de fichero
 
         TipoLectura = m_config.GetValue("Config", "Lectura", 0)
+        Top = m_config.GetValue("Form", "Top", 0)
+        Left = m_config.GetValue("Form", "Left", 0)
+        Height = m_config.GetValue("Form", "Height", 0)
+        Width = m_config.GetValue("Form", "Width", 0)
 
     End Sub
 End Class

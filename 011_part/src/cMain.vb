@@ -23,7 +23,7 @@ Public Class cMain
       frm.ShowDialog()
 
       Config = New ConfigXml(cFormatoTexto.NombreFichConfig)
-      If frm.WindowState <> Windows.Forms.FormWindowState.Minimized Then
+      If frm.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
          Config.SetKeyValue("Form", "Top", frm.Top)
          Config.SetKeyValue("Form", "Left", frm.Left)
          Config.SetKeyValue("Form", "Height", frm.Height)

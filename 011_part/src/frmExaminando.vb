@@ -90,7 +90,7 @@ Public Class frmExaminando
     End Sub
 
 
-    Private Sub dpFecha_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dpFecha_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dpFecha.DateChanged
         Leetexto()
     End Sub
 

@@ -1,0 +1,35 @@
+' Stand-in for the author's library tjUtilPack: the folders and web addresses of the suite.
+Imports System.IO
+
+Public Class Ruta
+
+    ''' <summary>Folder of the running program, without a trailing separator.</summary>
+    Public Shared ReadOnly Property Raiz As String
+        Get
+            Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property DatosVarios As String
+        Get
+            Return Carpeta("DatosVarios")
+        End Get
+    End Property
+
+    ''' <summary>Base of the web addresses: TJUTILPACK_WEB, else http://localhost:8080.</summary>
+    Public Shared ReadOnly Property Web As String
+        Get
+            Dim base As String = Environment.GetEnvironmentVariable("TJUTILPACK_WEB")
+            If String.IsNullOrEmpty(base) Then base = "http://localhost:8080"
+            Return base.TrimEnd("/"c)
+        End Get
+    End Property
+
+    ''' <summary>A data folder under Raiz, made when it is missing.</summary>
+    Private Shared Function Carpeta(nombre As String) As String
+        Dim ruta As String = Path.Combine(Raiz, nombre)
+        Directory.CreateDirectory(ruta)
+        Return ruta
+    End Function
+
+End Class
