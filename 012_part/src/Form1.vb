@@ -41,6 +41,24 @@ Public Class Form1
 
         'Add any initialization after the InitializeComponent() call
         AddHandler btnExpandir.Click, AddressOf Button1_Click
+        Me.ContextMenu = ContextMenu1
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Using dlg As New frmConfig
+            dlg.Owner = Me
+            dlg.ShowDialog()
+            If dlg.chkReloj.Checked Then
+                m_Tipo = eTipo.Reloj
+            ElseIf dlg.chkCuentaAtras.Checked Then
+                m_Tipo = eTipo.CuentaAtras
+            Else
+                m_Tipo = eTipo.Cronometro
+            End If
+            m_Marca = New TimeSpan(CInt(dlg.nudHoras.Value), CInt(dlg.nudMinutos.Value), CInt(dlg.nudSegundos.Value))
+            Me.TopMost = dlg.chkSiempreEncima.Checked
+        End Using
+        MostrarHora()
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
