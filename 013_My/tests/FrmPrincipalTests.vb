@@ -1,0 +1,87 @@
+Imports System.IO
+Imports Xunit
+
+Public Class FrmPrincipalTests
+
+    Public Sub New()
+        File.Delete(cFormatoTexto.NombreFichConfig)
+    End Sub
+
+    ''' <summary>Runs accion on the first open form of type T once it shows up (for modal dialogs).</summary>
+    Private Shared Sub AlAbrir(Of T As Form)(accion As Action(Of T))
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If TypeOf f Is T AndAlso f.Visible Then
+                                           reloj.Stop()
+                                           accion(CType(f, T))
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
+    End Sub
+
+    <Fact>
+    Public Sub ArrancaEnLaVentanaPrincipalYConservaSuSitio()
+        AlAbrir(Of frmPrincipal)(Sub(f)
+                                     f.Bounds = New Rectangle(140, 70, 520, 330)
+                                     f.Close()
+                                 End Sub)
+        cMain.Main()
+        Dim visto As Rectangle
+        AlAbrir(Of frmPrincipal)(Sub(f)
+                                     visto = f.Bounds
+                                     f.Close()
+                                 End Sub)
+        cMain.Main()
+        Assert.Equal(New Rectangle(140, 70, 520, 330), visto)
+    End Sub
+
+    <Fact>
+    Public Sub FormatoGuardadoSeAplicaAlTexto()
+        Dim fuente As String = Nothing
+        Using f As New frmPrincipal
+            f.Show()
+            Assert.Equal(HorizontalAlignment.Center, f.txtTexto.TextAlign)
+            AlAbrir(Of frmConfig)(Sub(c)
+                                      c.cbFuentes.SelectedIndex = c.cbFuentes.Items.Count - 1
+                                      fuente = c.cbFuentes.Text
+                                      c.cbTamaño.Text = "20"
+                                      c.chkNegrita.Checked = True
+                                      c.chkSubrayado.Checked = True
+                                      c.rbtDerecha.Checked = True
+                                      c.txtColor.BackColor = Color.Blue
+                                      c.txtColorFondo.BackColor = Color.Yellow
+                                      c.mnuGuardar.PerformClick()
+                                  End Sub)
+            f.mnuFormato.PerformClick()
+            Assert.Equal(fuente, f.txtTexto.Font.Name)
+            Assert.Equal(20, f.txtTexto.Font.Size)
+            Assert.True(f.txtTexto.Font.Bold And f.txtTexto.Font.Underline And Not f.txtTexto.Font.Italic)
+            Assert.Equal(HorizontalAlignment.Right, f.txtTexto.TextAlign)
+            Assert.Equal(Color.Blue.ToArgb, f.txtTexto.ForeColor.ToArgb)
+            Assert.Equal(Color.Yellow.ToArgb, f.txtTexto.BackColor.ToArgb)
+            f.Close()
+        End Using
+        Using f As New frmPrincipal
+            Assert.Equal(HorizontalAlignment.Right, f.txtTexto.TextAlign)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CancelarDejaElFormato()
+        Using f As New frmPrincipal
+            f.Show()
+            AlAbrir(Of frmConfig)(Sub(c)
+                                      c.rbtIzquierda.Checked = True
+                                      c.mnuCancelar.PerformClick()
+                                  End Sub)
+            f.mnuFormato.PerformClick()
+            Assert.Equal(HorizontalAlignment.Center, f.txtTexto.TextAlign)
+            f.Close()
+        End Using
+        Assert.False(File.Exists(cFormatoTexto.NombreFichConfig))
+    End Sub
+
+End Class
