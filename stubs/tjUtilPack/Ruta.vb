@@ -3,6 +3,9 @@ Imports System.IO
 
 Public Class Ruta
 
+    ''' <summary>The data folders under Raiz, each also a member of its own name.</summary>
+    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas"}
+
     ''' <summary>Folder of the running program, without a trailing separator.</summary>
     Public Shared ReadOnly Property Raiz As String
         Get
@@ -10,9 +13,29 @@ Public Class Ruta
         End Get
     End Property
 
+    ''' <summary>Makes Raiz and every data folder.</summary>
+    Public Shared Sub CrearRutas()
+        Directory.CreateDirectory(Raiz)
+        For Each nombre As String In Carpetas
+            Carpeta(nombre)
+        Next
+    End Sub
+
     Public Shared ReadOnly Property DatosVarios As String
         Get
             Return Carpeta("DatosVarios")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Temporales As String
+        Get
+            Return Carpeta("Temporales")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property PDFRevistas As String
+        Get
+            Return Carpeta("PDFRevistas")
         End Get
     End Property
 
