@@ -21,6 +21,24 @@ Public Class frmMenu
         AddHandler DataGridView1.CellEndEdit, AddressOf DataGridView1_CellEndEdit
     End Sub
 
+    Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If DataGridView1.CurrentRow IsNot Nothing AndAlso Not DataGridView1.CurrentRow.IsNewRow Then
+            m_FilaSeleccionada = DataGridView1.CurrentRow.Index
+            m_Marca = TimeSpan.FromMinutes(Val(DataGridView1.CurrentRow.Cells(1).Value))
+            m_Marca30 = m_Marca.Subtract(TimeSpan.FromSeconds(m_objFormatoTexto.UltimosSegundos))
+        End If
+        m_Inicio = DateTime.Now
+        lblHoraConclusion.Text = m_Inicio.Add(m_Marca).ToString("HH:mm:ss")
+        Me.Timer1.Start()
+        Me.btnStart.Enabled = False
+        Me.btnReset.Enabled = True
+        Me.chkVisualizarMinutos_CheckedChanged(Nothing, Nothing)
+    End Sub
+
+    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+        Me.DataGridView1_CurrentCellChanged(sender, e)
+    End Sub
+
     Dim WithEvents cellTextBox As DataGridViewTextBoxEditingControl
     Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, _
       ByVal e As DataGridViewEditingControlShowingEventArgs) _
