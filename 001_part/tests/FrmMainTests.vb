@@ -85,6 +85,28 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
+    Public Sub TipoLetraCambiaFuenteYColorDelNombre()
+        Using f As New frmMain
+            f.Show()
+            Dim reloj As New Timer With {.Interval = 100}
+            AddHandler reloj.Tick, Sub()
+                                       For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot f AndAlso x.Visible).ToList
+                                           reloj.Stop()
+                                           f.FontDialog1.Font = New Font(FontFamily.GenericMonospace, 16, FontStyle.Underline)
+                                           f.FontDialog1.Color = Color.Green
+                                           d.DialogResult = DialogResult.OK
+                                       Next
+                                   End Sub
+            reloj.Start()
+            f.btnTipoLetra1.PerformClick()
+            Assert.Equal(FontFamily.GenericMonospace.Name, f.txtNombre.Font.Name)
+            Assert.True(f.txtNombre.Font.Underline)
+            Assert.Equal(Color.Green.ToArgb, f.txtNombre.ForeColor.ToArgb)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AcercaDeMuestraElPrograma()
         Dim texto As String = Nothing
         Using f As New frmMain
