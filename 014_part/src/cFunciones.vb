@@ -177,6 +177,7 @@ Public Class cFunciones
             StreamReader.Close()
             'Si es necesario rellena la tabla con registros vacios
             For Fila = NumFichero + 1 To 366
+                m_Informe(Fila).Fecha = Nothing
                 m_Informe(Fila).Horas = ""
                 m_Informe(Fila).Minutos = ""
                 m_Informe(Fila).RS_Revistas = ""
@@ -213,6 +214,7 @@ Public Class cFunciones
             StreamWriter = New System.IO.StreamWriter(FicheroPath)
 
             For NumDia = 0 To 366
+                If m_Informe(NumDia).Fecha = Nothing Then Exit For
                 'Fecha      yyyyMMdd
                 linea = m_Informe(NumDia).Fecha.ToString("yyyyMMdd") & separador
                 linea &= m_Informe(NumDia).Horas & separador

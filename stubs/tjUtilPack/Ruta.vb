@@ -4,7 +4,7 @@ Imports System.IO
 Public Class Ruta
 
     ''' <summary>The data folders under Raiz, each also a member of its own name.</summary>
-    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas"}
+    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes"}
 
     ''' <summary>Folder of the running program, without a trailing separator.</summary>
     Public Shared ReadOnly Property Raiz As String
@@ -36,6 +36,12 @@ Public Class Ruta
     Public Shared ReadOnly Property PDFRevistas As String
         Get
             Return Carpeta("PDFRevistas")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Informes As String
+        Get
+            Return Carpeta("Informes")
         End Get
     End Property
 

@@ -1,0 +1,4 @@
+''' <summary>Fichero de configuración de TimeJW.</summary>
+Public Class cFormatoTexto
+    Public Shared NombreFichConfig As String = IO.Path.Combine(tjUtilPack.Ruta.Raiz, "configTimeJW.xml")
+End Class

@@ -1,0 +1,139 @@
+Imports System.IO
+Imports tjUtilPack
+Imports Xunit
+
+Public Class FrmInicioSesionTests
+
+    Public Sub New()
+        For Each fichero As String In Directory.GetFiles(Ruta.Informes)
+            File.Delete(fichero)
+        Next
+        File.Delete(cFormatoTexto.NombreFichConfig)
+    End Sub
+
+    ''' <summary>Runs accion on the first open form whose type is named nombre once it shows up (for modal dialogs).</summary>
+    Private Shared Sub AlAbrir(nombre As String, accion As Action(Of Form))
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.GetType.Name = nombre AndAlso f.Visible Then
+                                           reloj.Stop()
+                                           accion(f)
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
+    End Sub
+
+    Private Shared Sub Crear(f As frmInicioSesion, usuario As String, año As String)
+        f.txtUsuario.Text = usuario
+        f.txtAñoServicio.Text = año
+        f.btnCrear.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub CrearUsuarioGeneraSusFicherosUnaSolaVez()
+        Using f As New frmInicioSesion
+            f.Show()
+            Crear(f, "Ana", "2023_2024")
+            Dim dias() As String = File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2023_2024.txt"))
+            Assert.Equal(366, dias.Length)
+            Assert.Equal("20230901···············", dias(0))
+            Assert.StartsWith("20240831", dias(365))
+            Assert.Equal(12, File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2023_2024.met")).Length)
+            Assert.Equal({"Ana_2023_2024"}, f.lstUsuarios.Items.Cast(Of String))
+            Dim aviso As String = Nothing
+            AlAbrir("MessageBoxForm", Sub(m)
+                                          aviso = CStr(m.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m))
+                                          m.DialogResult = DialogResult.OK
+                                      End Sub)
+            Crear(f, "Ana", "2023_2024")
+            Assert.StartsWith("Ya existe el usuario", aviso)
+            Assert.Equal(366, File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2023_2024.txt")).Length)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListarYBorrarUsuarios()
+        Using f As New frmInicioSesion
+            f.Show()
+            Crear(f, "Ana", "2023_2024")
+            Crear(f, "Luis", "2024_2025")
+            Assert.Equal({"Ana_2023_2024", "Luis_2024_2025"}, f.lstUsuarios.Items.Cast(Of String).OrderBy(Function(u) u))
+            f.lstUsuarios.SelectedItem = "Ana_2023_2024"
+            f.btnBorrar.PerformClick()
+            Assert.Equal({"Luis_2024_2025"}, f.lstUsuarios.Items.Cast(Of String))
+            Assert.False(File.Exists(Path.Combine(Ruta.Informes, "Ana_2023_2024.met")))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InformesMetasYNotaSeGuardanYSeLeen()
+        Using f As New frmInicioSesion
+            f.Show()
+            Crear(f, "Ana", "2024_2025")
+            Crear(f, "Luis", "2023_2024")
+            f.lstUsuarios.SelectedItem = "Luis_2023_2024"
+            f.btnAbrir.PerformClick()
+            f.lstUsuarios.SelectedItem = "Ana_2024_2025"
+            f.btnAbrir.PerformClick()
+            Assert.Equal(365, f.dgvInforme.Rows.Count)
+            Assert.Equal(12, f.dgvMeta.Rows.Count)
+            f.dgvInforme.Rows(2).Cells("Horas").Value = "3"
+            f.dgvInforme.Rows(2).Cells("Obser1").Value = "Mañana"
+            f.dgvMeta.Rows(0).Cells("Horas").Value = "50"
+            f.txtNota.Text = "Nota del año"
+            f.btnGrabar.PerformClick()
+            f.Close()
+        End Using
+        ' a saved year keeps exactly its days
+        Dim dias() As String = File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2024_2025.txt"))
+        Assert.Equal(365, dias.Length)
+        Assert.StartsWith("20240903·3·", dias(2))
+        Using f As New frmInicioSesion
+            f.Show()
+            f.lstUsuarios.SelectedItem = "Ana_2024_2025"
+            f.btnAbrir.PerformClick()
+            Assert.Equal("3", f.dgvInforme.Rows(2).Cells("Horas").Value)
+            Assert.Equal("Mañana", f.dgvInforme.Rows(2).Cells("Obser1").Value)
+            Assert.Equal("50", f.dgvMeta.Rows(0).Cells("Horas").Value)
+            Assert.Equal("Nota del año", f.txtNota.Text.TrimEnd)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElGraficoSeAbre()
+        Dim titulo As String = Nothing
+        Using f As New frmInicioSesion
+            f.Show()
+            AlAbrir("frmGrafico", Sub(g)
+                                      titulo = g.Text
+                                      g.Close()
+                                  End Sub)
+            f.btnGrafico.PerformClick()
+            f.Close()
+        End Using
+        Assert.Equal("Meta", titulo)
+    End Sub
+
+    <Fact>
+    Public Sub LaVentanaConservaPosicionYTamano()
+        AlAbrir("frmInicioSesion", Sub(f)
+                                       f.Bounds = New Rectangle(110, 60, 700, 500)
+                                       f.Close()
+                                   End Sub)
+        cMain.Main()
+        Dim visto As Rectangle
+        AlAbrir("frmInicioSesion", Sub(f)
+                                       visto = f.Bounds
+                                       f.Close()
+                                   End Sub)
+        cMain.Main()
+        Assert.Equal(New Rectangle(110, 60, 700, 500), visto)
+    End Sub
+
+End Class
