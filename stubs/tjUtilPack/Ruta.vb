@@ -4,7 +4,7 @@ Imports System.IO
 Public Class Ruta
 
     ''' <summary>The data folders under Raiz, each also a member of its own name.</summary>
-    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes"}
+    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes", "DatosAtlas"}
 
     ''' <summary>Folder of the running program, without a trailing separator.</summary>
     Public Shared ReadOnly Property Raiz As String
@@ -42,6 +42,12 @@ Public Class Ruta
     Public Shared ReadOnly Property Informes As String
         Get
             Return Carpeta("Informes")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property DatosAtlas As String
+        Get
+            Return Carpeta("DatosAtlas")
         End Get
     End Property
 
