@@ -226,7 +226,7 @@ Public Class SettingsBase
 
 
         For Each mpNode In mapList
-            Me.Set(mpNode.Attributes.Item("key").Value, mpNode.InnerText)
+            Me.Set(mpNode.Attributes("key").Value, mpNode.InnerText)
         Next
 
     End Sub

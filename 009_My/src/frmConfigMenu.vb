@@ -135,7 +135,7 @@ Public Class frmConfigMenu
         Else
             Dialogo.FileName = ""
         End If
-        If Dialogo.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+        If Dialogo.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             Return Dialogo.FileName
         Else
             Return Nothing
