@@ -626,6 +626,7 @@ Public Class frmMain
                             End If
                         End If
                     Next
+                    PrimeraBibla = False
                 End If
             Next
         Else
@@ -649,6 +650,7 @@ Public Class frmMain
                             End If
                         End If
 
+                        PrimeraBibla = True
                         For i As Integer = 0 To lvwTraducciones.Items.Count - 1
                             If lvwTraducciones.Items(i).Checked Then
                                 Resultados.ListaTextos.Clear()
@@ -664,6 +666,7 @@ Public Class frmMain
 
                                     mFormateo.Formatear(Resultados.ListaTextos(0).VersiculosToString(False, True, chkSepararVersiculos.Checked), cFormatoTexto.eTipoLinea.Suelto, txtDatos.RichTextBox1)
                                 End If
+                                PrimeraBibla = False
                             End If
                         Next
                     ElseIf RespuestaLibro = 67 Then

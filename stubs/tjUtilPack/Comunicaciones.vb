@@ -27,4 +27,22 @@ Public Class Comunicaciones
         End Using
     End Function
 
+    ''' <summary>Downloads a file from url, else from urlAlternativa, into destino; no file is left when both fail.</summary>
+    Public Shared Function DescargarLista(url As String, urlAlternativa As String, destino As String) As Boolean
+        For Each direccion As String In {url, urlAlternativa}
+            Dim temporal As String = destino & ".descarga"
+            Try
+                Using cliente As New WebClient
+                    cliente.DownloadFile(direccion, temporal)
+                End Using
+                IO.File.Copy(temporal, destino, True)
+                Return True
+            Catch ex As Exception
+            Finally
+                IO.File.Delete(temporal)
+            End Try
+        Next
+        Return False
+    End Function
+
 End Class

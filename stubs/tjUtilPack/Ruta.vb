@@ -4,7 +4,7 @@ Imports System.IO
 Public Class Ruta
 
     ''' <summary>The data folders under Raiz, each also a member of its own name.</summary>
-    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes", "DatosAtlas"}
+    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes", "DatosAtlas", "Biblias", "Listas", "ListasPersonales"}
 
     ''' <summary>Folder of the running program, without a trailing separator.</summary>
     Public Shared ReadOnly Property Raiz As String
@@ -51,12 +51,44 @@ Public Class Ruta
         End Get
     End Property
 
+    Public Shared ReadOnly Property Biblias As String
+        Get
+            Return Carpeta("Biblias")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Listas As String
+        Get
+            Return Carpeta("Listas")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property ListasPersonales As String
+        Get
+            Return Carpeta("ListasPersonales")
+        End Get
+    End Property
+
     ''' <summary>Base of the web addresses: TJUTILPACK_WEB, else http://localhost:8080.</summary>
     Public Shared ReadOnly Property Web As String
         Get
             Dim base As String = Environment.GetEnvironmentVariable("TJUTILPACK_WEB")
             If String.IsNullOrEmpty(base) Then base = "http://localhost:8080"
             Return base.TrimEnd("/"c)
+        End Get
+    End Property
+
+    ''' <summary>Where the weekly lists of texts are downloaded from: Web/listas.</summary>
+    Public Shared ReadOnly Property WebDescargaLista As String
+        Get
+            Return Web & "/listas"
+        End Get
+    End Property
+
+    ''' <summary>The second place for the weekly lists: Web/listas2.</summary>
+    Public Shared ReadOnly Property WebDescargaListaAlternativa As String
+        Get
+            Return Web & "/listas2"
         End Get
     End Property
 
