@@ -65,7 +65,7 @@ Public Class frmMenu
             Exit Sub
         End If
 
-        If Comunicaciones.HayVersionNueva() Then Application.Exit()
+        If Comunicaciones.HayVersionNueva() Then Application.Exit() : Me.Dispose()
 
     End Sub
 
@@ -594,7 +594,7 @@ Public Class frmMenu
         Dim idiomai As String
         Dim linea() As String
 
-        Dim item As cItem
+        Dim item As ListItem
 
         cbIdioma.Items.Clear()
 
@@ -619,7 +619,7 @@ Public Class frmMenu
                         Exit Do
                     Else
                         linea = idiomai.Split("@")
-                        item = New cItem(linea(1).Trim, linea(0).Trim)
+                        item = New ListItem(linea(1).Trim, linea(0).Trim)
                         cbIdioma.Items.Add(item)
                     End If
                 Loop
@@ -627,27 +627,27 @@ Public Class frmMenu
         End If
 
         If cbIdioma.Items.Count = 0 Then
-            Me.cbIdioma.Items.Add(New cItem("Español", cIdiomas.Clave(cIdiomas.eIdioma.Español)))
-            Me.cbIdioma.Items.Add(New cItem("Ingles", cIdiomas.Clave(cIdiomas.eIdioma.Inglés)))
-            Me.cbIdioma.Items.Add(New cItem("Italiano", cIdiomas.Clave(cIdiomas.eIdioma.Italiano)))
-            Me.cbIdioma.Items.Add(New cItem("Portugues", cIdiomas.Clave(cIdiomas.eIdioma.Portugués)))
-            Me.cbIdioma.Items.Add(New cItem("Frances", cIdiomas.Clave(cIdiomas.eIdioma.Francés)))
-            Me.cbIdioma.Items.Add(New cItem("Aleman", cIdiomas.Clave(cIdiomas.eIdioma.Alemán)))
-            Me.cbIdioma.Items.Add(New cItem("Bulgaro", cIdiomas.Clave(cIdiomas.eIdioma.Bulgaro)))
-            Me.cbIdioma.Items.Add(New cItem("Checo", cIdiomas.Clave(cIdiomas.eIdioma.Checo)))
-            Me.cbIdioma.Items.Add(New cItem("Danes", cIdiomas.Clave(cIdiomas.eIdioma.Danés)))
-            Me.cbIdioma.Items.Add(New cItem("Finaldes", cIdiomas.Clave(cIdiomas.eIdioma.Finalandés)))
-            Me.cbIdioma.Items.Add(New cItem("Holandes", cIdiomas.Clave(cIdiomas.eIdioma.Holandés)))
-            Me.cbIdioma.Items.Add(New cItem("Hungaro", cIdiomas.Clave(cIdiomas.eIdioma.Húngaro)))
-            Me.cbIdioma.Items.Add(New cItem("Noruego", cIdiomas.Clave(cIdiomas.eIdioma.Noruego)))
-            Me.cbIdioma.Items.Add(New cItem("Polaco", cIdiomas.Clave(cIdiomas.eIdioma.Polaco)))
-            Me.cbIdioma.Items.Add(New cItem("Ruso", cIdiomas.Clave(cIdiomas.eIdioma.Ruso)))
-            Me.cbIdioma.Items.Add(New cItem("Sueco", cIdiomas.Clave(cIdiomas.eIdioma.Sueco)))
-            Me.cbIdioma.Items.Add(New cItem("Coreano", cIdiomas.Clave(cIdiomas.eIdioma.Coreano)))
-            Me.cbIdioma.Items.Add(New cItem("Japones", cIdiomas.Clave(cIdiomas.eIdioma.Japonés)))
-            Me.cbIdioma.Items.Add(New cItem("Portugues Europeo", cIdiomas.Clave(cIdiomas.eIdioma.Portugués_Europeo)))
-            Me.cbIdioma.Items.Add(New cItem("Chino Mandarin Simplificado", cIdiomas.Clave(cIdiomas.eIdioma.Chino_Mandarín_Simplificado)))
-            Me.cbIdioma.Items.Add(New cItem("Chino Mandarin Tradicional", cIdiomas.Clave(cIdiomas.eIdioma.Chino_Mandarín_Tradicional)))
+            Me.cbIdioma.Items.Add(New ListItem("Español", cIdiomas.Clave(cIdiomas.eIdioma.Español)))
+            Me.cbIdioma.Items.Add(New ListItem("Ingles", cIdiomas.Clave(cIdiomas.eIdioma.Inglés)))
+            Me.cbIdioma.Items.Add(New ListItem("Italiano", cIdiomas.Clave(cIdiomas.eIdioma.Italiano)))
+            Me.cbIdioma.Items.Add(New ListItem("Portugues", cIdiomas.Clave(cIdiomas.eIdioma.Portugués)))
+            Me.cbIdioma.Items.Add(New ListItem("Frances", cIdiomas.Clave(cIdiomas.eIdioma.Francés)))
+            Me.cbIdioma.Items.Add(New ListItem("Aleman", cIdiomas.Clave(cIdiomas.eIdioma.Alemán)))
+            Me.cbIdioma.Items.Add(New ListItem("Bulgaro", cIdiomas.Clave(cIdiomas.eIdioma.Bulgaro)))
+            Me.cbIdioma.Items.Add(New ListItem("Checo", cIdiomas.Clave(cIdiomas.eIdioma.Checo)))
+            Me.cbIdioma.Items.Add(New ListItem("Danes", cIdiomas.Clave(cIdiomas.eIdioma.Danés)))
+            Me.cbIdioma.Items.Add(New ListItem("Finaldes", cIdiomas.Clave(cIdiomas.eIdioma.Finalandés)))
+            Me.cbIdioma.Items.Add(New ListItem("Holandes", cIdiomas.Clave(cIdiomas.eIdioma.Holandés)))
+            Me.cbIdioma.Items.Add(New ListItem("Hungaro", cIdiomas.Clave(cIdiomas.eIdioma.Húngaro)))
+            Me.cbIdioma.Items.Add(New ListItem("Noruego", cIdiomas.Clave(cIdiomas.eIdioma.Noruego)))
+            Me.cbIdioma.Items.Add(New ListItem("Polaco", cIdiomas.Clave(cIdiomas.eIdioma.Polaco)))
+            Me.cbIdioma.Items.Add(New ListItem("Ruso", cIdiomas.Clave(cIdiomas.eIdioma.Ruso)))
+            Me.cbIdioma.Items.Add(New ListItem("Sueco", cIdiomas.Clave(cIdiomas.eIdioma.Sueco)))
+            Me.cbIdioma.Items.Add(New ListItem("Coreano", cIdiomas.Clave(cIdiomas.eIdioma.Coreano)))
+            Me.cbIdioma.Items.Add(New ListItem("Japones", cIdiomas.Clave(cIdiomas.eIdioma.Japonés)))
+            Me.cbIdioma.Items.Add(New ListItem("Portugues Europeo", cIdiomas.Clave(cIdiomas.eIdioma.Portugués_Europeo)))
+            Me.cbIdioma.Items.Add(New ListItem("Chino Mandarin Simplificado", cIdiomas.Clave(cIdiomas.eIdioma.Chino_Mandarín_Simplificado)))
+            Me.cbIdioma.Items.Add(New ListItem("Chino Mandarin Tradicional", cIdiomas.Clave(cIdiomas.eIdioma.Chino_Mandarín_Tradicional)))
         End If
 
         cbIdioma.Sorted = True
@@ -676,7 +676,7 @@ Public Class frmMenu
             Exit Sub
         Else
             Me.Text = "Actualizando Lista - tjUpdate"
-            clave = DirectCast(cbIdioma.SelectedItem, cItem).Valor
+            clave = DirectCast(cbIdioma.SelectedItem, ListItem).Valor
         End If
 
         mRevistas.Clear()

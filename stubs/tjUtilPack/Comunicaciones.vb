@@ -19,12 +19,16 @@ Public Class Comunicaciones
         End Try
     End Function
 
-    ''' <summary>The text of a web address (UTF-8).</summary>
+    ''' <summary>The text of a web address (UTF-8); "" when it can't be read.</summary>
     Public Shared Function LeerPagina(url As String) As String
-        Using cliente As New WebClient
-            cliente.Encoding = Text.Encoding.UTF8
-            Return cliente.DownloadString(url)
-        End Using
+        Try
+            Using cliente As New WebClient
+                cliente.Encoding = Text.Encoding.UTF8
+                Return cliente.DownloadString(url)
+            End Using
+        Catch ex As Exception
+            Return ""
+        End Try
     End Function
 
     ''' <summary>Downloads a file from url, else from urlAlternativa, into destino; no file is left when both fail.</summary>

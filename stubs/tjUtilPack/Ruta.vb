@@ -4,7 +4,7 @@ Imports System.IO
 Public Class Ruta
 
     ''' <summary>The data folders under Raiz, each also a member of its own name.</summary>
-    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes", "DatosAtlas", "Biblias", "Listas", "ListasPersonales"}
+    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes", "DatosAtlas", "Biblias", "Listas", "ListasPersonales", "MP3Revistas", "MP3Libros", "MP3Dramas", "MP3Musica", "MP3Biblia"}
 
     ''' <summary>Folder of the running program, without a trailing separator.</summary>
     Public Shared ReadOnly Property Raiz As String
@@ -69,6 +69,36 @@ Public Class Ruta
         End Get
     End Property
 
+    Public Shared ReadOnly Property MP3Revistas As String
+        Get
+            Return Carpeta("MP3Revistas")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property MP3Libros As String
+        Get
+            Return Carpeta("MP3Libros")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property MP3Dramas As String
+        Get
+            Return Carpeta("MP3Dramas")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property MP3Musica As String
+        Get
+            Return Carpeta("MP3Musica")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property MP3Biblia As String
+        Get
+            Return Carpeta("MP3Biblia")
+        End Get
+    End Property
+
     ''' <summary>Base of the web addresses: TJUTILPACK_WEB, else http://localhost:8080.</summary>
     Public Shared ReadOnly Property Web As String
         Get
@@ -89,6 +119,13 @@ Public Class Ruta
     Public Shared ReadOnly Property WebDescargaListaAlternativa As String
         Get
             Return Web & "/listas2"
+        End Get
+    End Property
+
+    ''' <summary>Where the updater's catalogue descargas.txt is: Web/update.</summary>
+    Public Shared ReadOnly Property WebDescargaUpdate As String
+        Get
+            Return Web & "/update"
         End Get
     End Property
 

@@ -1,0 +1,163 @@
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports tjUtilPack
+Imports Xunit
+
+Public Class FrmMenuTests
+    Implements IDisposable
+
+    Private ReadOnly mServidor As New HttpListener
+    Private ReadOnly mFicheros As New Dictionary(Of String, Byte())
+    Private ReadOnly mMes As String = Date.Today.ToString("yyyyMM")
+
+    ''' <summary>A web stand-in on this machine (with ranges, for resuming) and its catalogue; nothing downloaded yet.</summary>
+    Public Sub New()
+        For Each carpeta As String In {Ruta.Temporales, Ruta.Biblias, Ruta.PDFRevistas, Ruta.MP3Revistas}
+            Directory.Delete(carpeta, True)
+        Next
+        Ruta.CrearRutas()
+        Dim puerto As Integer = New Random().Next(20000, 40000)
+        Dim web As String = "http://127.0.0.1:" & puerto
+        mServidor.Prefixes.Add(web & "/")
+        mServidor.Start()
+        Environment.SetEnvironmentVariable("TJUTILPACK_WEB", web)
+        mFicheros("/update/descargas.txt") = Text.Encoding.UTF8.GetBytes(String.Join(vbLf, {
+            "S@Español", "E@English",
+            "[PDFREVISTAS]", web & "/f/", "w@Atalaya PDF@w_{0}_{1}.pdf",
+            "[TJBIBLOS]", web & "/f/", "NM.bbl@Nuevo Mundo@NM.zip", "RV.bbl@Reina-Valera@RV.bbl"}))
+        mFicheros("/f/w_S_" & mMes & ".pdf") = Text.Encoding.UTF8.GetBytes(New String("p"c, 40000))
+        mFicheros("/f/RV.bbl") = Text.Encoding.UTF8.GetBytes("RV" & vbTab & "Reina-Valera")
+        Using zip As New MemoryStream
+            Using escritor As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(zip)
+                escritor.PutNextEntry(New ICSharpCode.SharpZipLib.Zip.ZipEntry("NM.bbl"))
+                Dim datos() As Byte = Text.Encoding.UTF8.GetBytes("NM" & vbTab & "Nuevo Mundo")
+                escritor.Write(datos, 0, datos.Length)
+            End Using
+            mFicheros("/f/NM.zip") = zip.ToArray()
+        End Using
+        Threading.Tasks.Task.Run(AddressOf Servir)
+    End Sub
+
+    Private Sub Servir()
+        Try
+            While mServidor.IsListening
+                Dim peticion As HttpListenerContext = mServidor.GetContext()
+                Dim datos() As Byte = Nothing
+                If Not mFicheros.TryGetValue(peticion.Request.Url.AbsolutePath, datos) Then
+                    peticion.Response.StatusCode = 404
+                Else
+                    Dim desde As Integer = 0
+                    Dim rango As String = peticion.Request.Headers("Range")
+                    If rango IsNot Nothing Then
+                        desde = CInt(rango.Replace("bytes=", "").Split("-"c)(0))
+                        peticion.Response.StatusCode = 206
+                    End If
+                    peticion.Response.ContentLength64 = datos.Length - desde
+                    peticion.Response.OutputStream.Write(datos, desde, datos.Length - desde)
+                End If
+                peticion.Response.Close()
+            End While
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mServidor.Stop()
+    End Sub
+
+    ''' <summary>Runs accion on the first open form whose type is named nombre once it shows up (for modal dialogs).</summary>
+    Private Shared Sub AlAbrir(nombre As String, accion As Action(Of Form))
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.GetType.Name = nombre AndAlso f.Visible Then
+                                           reloj.Stop()
+                                           accion(f)
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
+    End Sub
+
+    Private Shared Function Grupos(f As frmMenu) As String()
+        Return f.twvPublicaciones.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text.Split("["c)(0).Trim & ": " & String.Join(", ", n.Nodes.Cast(Of TreeNode).Select(Function(h) h.Text.Split("["c)(0).Trim))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub LosIdiomasVienenDelCatalogoODeLaListaPropia()
+        Using f As New frmMenu
+            Assert.Equal({"English", "Español"}, f.cbIdioma.Items.Cast(Of Object).Select(Function(i) i.ToString))
+            Assert.Equal("Español", f.cbIdioma.Text)
+        End Using
+        mServidor.Stop()
+        File.Delete(Path.Combine(Ruta.Temporales, "descargas.txt"))
+        Using f As New frmMenu
+            Assert.Equal(21, f.cbIdioma.Items.Count)
+            Assert.Equal("Español", f.cbIdioma.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ActualizarListaDejaFueraLoQueYaEsta()
+        File.WriteAllText(Path.Combine(Ruta.Biblias, "RV.bbl"), "")
+        Using f As New frmMenu
+            f.Show()
+            f.btnActualizarLista.PerformClick()
+            Assert.Equal({"PDF Revistas: Atalaya PDF " & Date.Today.ToString("yyyy-MM (MMMM)"), "tjBiblos y tjDiccionarios: Nuevo Mundo"}, Grupos(f))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DescargarReanudaDescomprimeYColoca()
+        Dim pdf As String = "w_S_" & mMes & ".pdf"
+        File.WriteAllBytes(Path.Combine(Ruta.Temporales, pdf), mFicheros("/f/" & pdf).Take(10000).ToArray())
+        Using f As New frmMenu
+            f.Show()
+            f.btnActualizarLista.PerformClick()
+            For Each grupo As TreeNode In f.twvPublicaciones.Nodes
+                grupo.Checked = True
+                f.GetType().GetMethod("twvPublicaciones_AfterCheck", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.twvPublicaciones, New TreeViewEventArgs(grupo, TreeViewAction.ByMouse)})
+            Next
+            Assert.True(f.twvPublicaciones.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).All(Function(n) n.Checked))
+            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.OK)
+            f.btnDownload.PerformClick()
+            Assert.Empty(f.twvPublicaciones.Nodes)
+            f.Close()
+        End Using
+        Assert.Equal(mFicheros("/f/" & pdf), File.ReadAllBytes(Path.Combine(Ruta.PDFRevistas, "S", Date.Today.ToString("yyyy"), pdf)))
+        Assert.Equal("NM" & vbTab & "Nuevo Mundo", File.ReadAllText(Path.Combine(Ruta.Biblias, "NM.bbl")))
+        Assert.Equal("RV" & vbTab & "Reina-Valera", File.ReadAllText(Path.Combine(Ruta.Biblias, "RV.bbl")))
+        Assert.Empty(Directory.GetFiles(Ruta.Temporales).Where(Function(n) Not n.EndsWith("descargas.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ModoDesatendidoDescargaSusGruposYTermina()
+        Dim programa As New ProcessStartInfo("mono", """" & Path.Combine(Ruta.Raiz, "tjupdate.exe") & """ /IEspañol /GtjBiblos") With {.UseShellExecute = False}
+        Using proceso As Process = Process.Start(programa)
+            For i As Integer = 1 To 100
+                If File.Exists(Path.Combine(Ruta.Biblias, "RV.bbl")) AndAlso File.Exists(Path.Combine(Ruta.Biblias, "NM.bbl")) Then Exit For
+                Threading.Thread.Sleep(200)
+            Next
+            If Not proceso.HasExited Then proceso.Kill()
+        End Using
+        Assert.True(File.Exists(Path.Combine(Ruta.Biblias, "NM.bbl")))
+        Assert.Empty(Directory.GetFiles(Ruta.PDFRevistas, "*.pdf", SearchOption.AllDirectories))
+    End Sub
+
+    <Fact>
+    Public Sub AcercaDeMuestraElPrograma()
+        Dim texto As String = Nothing
+        Using f As New frmMenu
+            AlAbrir("frmAcercaDe", Sub(a)
+                                       texto = a.Text
+                                       a.Close()
+                                   End Sub)
+            f.GetType().GetMethod("AcercaDe_LinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+        End Using
+        Assert.Contains("tjUpdate", texto)
+    End Sub
+
+End Class
