@@ -4,7 +4,7 @@ Imports System.IO
 Public Class Ruta
 
     ''' <summary>The data folders under Raiz, each also a member of its own name.</summary>
-    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes", "DatosAtlas", "Biblias", "Listas", "ListasPersonales", "MP3Revistas", "MP3Libros", "MP3Dramas", "MP3Musica", "MP3Biblia"}
+    Private Shared ReadOnly Carpetas() As String = {"DatosVarios", "Temporales", "PDFRevistas", "Informes", "DatosAtlas", "Biblias", "Listas", "ListasPersonales", "MP3Revistas", "MP3Libros", "MP3Dramas", "MP3Musica", "MP3Biblia", "MP3Listas"}
 
     ''' <summary>Folder of the running program, without a trailing separator.</summary>
     Public Shared ReadOnly Property Raiz As String
@@ -96,6 +96,12 @@ Public Class Ruta
     Public Shared ReadOnly Property MP3Biblia As String
         Get
             Return Carpeta("MP3Biblia")
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property MP3Listas As String
+        Get
+            Return Carpeta("MP3Listas")
         End Get
     End Property
 
