@@ -328,8 +328,8 @@ Public Class FrmMain
         cbOpciones.SelectedIndex = 0
         Dim objConfig As New ConfigXml(frmConfig.NombreFichConfig)
         mTraduccion = objConfig.GetValue("General", "TraduccionOrigen", "")
-        cbOpciones.SelectedIndex = objConfig.GetValue("General", "TipoOrigen", 0)
         mIdiomaOrigen = objConfig.GetValue("General", "IdiomaOrigen", 0)
+        cbOpciones.SelectedIndex = objConfig.GetValue("General", "TipoOrigen", 0)
         objConfig = Nothing
     End Sub
 

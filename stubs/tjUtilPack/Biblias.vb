@@ -29,22 +29,28 @@ Namespace Biblias
             Dim ficheros() As String = Directory.GetFiles(rutaBiblias, "*.bbl")
             Array.Sort(ficheros, StringComparer.OrdinalIgnoreCase)
             For Each fichero As String In ficheros
-                Dim lineas() As String = File.ReadAllLines(fichero, Encoding.UTF8)
-                If lineas.Length = 0 Then Continue For
-                Dim cabecera() As String = lineas(0).Split(ControlChars.Tab)
-                Dim biblia As New DataBible With {.BibliaClave = cabecera(0).Trim, .BibliaNombre = If(cabecera.Length > 1, cabecera(1).Trim, cabecera(0).Trim)}
-                For n As Integer = 1 To lineas.Length - 1
-                    Dim campos() As String = lineas(n).Split(New Char() {ControlChars.Tab}, 4)
-                    Dim libro, capitulo, versiculo As Integer
-                    If campos.Length = 4 AndAlso Integer.TryParse(campos(0), libro) AndAlso Integer.TryParse(campos(1), capitulo) AndAlso Integer.TryParse(campos(2), versiculo) Then
-                        Dim clave As Integer = libro * 1000 + capitulo
-                        If Not biblia.Capitulos.ContainsKey(clave) Then biblia.Capitulos(clave) = New SortedDictionary(Of Integer, String)
-                        biblia.Capitulos(clave)(versiculo) = campos(3).Trim
-                    End If
-                Next
-                m_Biblias.Add(biblia)
+                Dim biblia As DataBible = Leer(fichero)
+                If biblia IsNot Nothing Then m_Biblias.Add(biblia)
             Next
         End Sub
+
+        ''' <summary>One translation file; Nothing when it is empty.</summary>
+        Friend Shared Function Leer(fichero As String) As DataBible
+            Dim lineas() As String = File.ReadAllLines(fichero, Encoding.UTF8)
+            If lineas.Length = 0 Then Return Nothing
+            Dim cabecera() As String = lineas(0).Split(ControlChars.Tab)
+            Dim biblia As New DataBible With {.BibliaClave = cabecera(0).Trim, .BibliaNombre = If(cabecera.Length > 1, cabecera(1).Trim, cabecera(0).Trim)}
+            For n As Integer = 1 To lineas.Length - 1
+                Dim campos() As String = lineas(n).Split(New Char() {ControlChars.Tab}, 4)
+                Dim libro, capitulo, versiculo As Integer
+                If campos.Length = 4 AndAlso Integer.TryParse(campos(0), libro) AndAlso Integer.TryParse(campos(1), capitulo) AndAlso Integer.TryParse(campos(2), versiculo) Then
+                    Dim clave As Integer = libro * 1000 + capitulo
+                    If Not biblia.Capitulos.ContainsKey(clave) Then biblia.Capitulos(clave) = New SortedDictionary(Of Integer, String)
+                    biblia.Capitulos(clave)(versiculo) = campos(3).Trim
+                End If
+            Next
+            Return biblia
+        End Function
 
         Public ReadOnly Property Ruta As String
             Get
@@ -68,7 +74,10 @@ Namespace Biblias
         ''' such as "1-3,5". False, and nothing added, when the translation has none of them.
         ''' </summary>
         Public Function ConsultarTexto(biblia As Integer, libro As Integer, capitulo As Integer, versiculos As String, resultados As cResultados) As Boolean
-            Dim datos As DataBible = Me.Biblia(biblia)
+            Return Consultar(Me.Biblia(biblia), libro, capitulo, versiculos, resultados)
+        End Function
+
+        Friend Shared Function Consultar(datos As DataBible, libro As Integer, capitulo As Integer, versiculos As String, resultados As cResultados) As Boolean
             Dim textos As SortedDictionary(Of Integer, String) = Nothing
             If Not datos.Capitulos.TryGetValue(libro * 1000 + capitulo, textos) Then Return False
             Dim resultado As New cResultados.cResultado(datos, libro, capitulo)
@@ -110,6 +119,32 @@ Namespace Biblias
                 Next
             Next
             Return resultados.ListaTextos.Count > 0
+        End Function
+
+    End Class
+
+    ''' <summary>
+    ''' The online bible of one language: the web stand-in serves it as Web/biblias/(language code).bbl, in the
+    ''' format above; it is kept in Ruta.Temporales once read, and read from there afterwards.
+    ''' </summary>
+    Public Class BibliaWeb
+
+        Private ReadOnly m_Biblia As BibleEngine.DataBible
+
+        Public Sub New(idioma As Integer)
+            Dim clave As String = cIdiomas.Clave(CType(idioma, cIdiomas.eIdioma))
+            Dim fichero As String = Path.Combine(Global.tjUtilPack.Ruta.Temporales, "biblia_" & clave & ".bbl")
+            If Not File.Exists(fichero) Then
+                Dim direccion As String = Global.tjUtilPack.Ruta.Web & "/biblias/" & clave & ".bbl"
+                Comunicaciones.DescargarLista(direccion, direccion, fichero)
+            End If
+            If File.Exists(fichero) Then m_Biblia = BibleEngine.Leer(fichero)
+        End Sub
+
+        ''' <summary>As BibleEngine.ConsultarTexto, from the online bible; nothing when it could not be had.</summary>
+        Public Function LeerBiblia_OnLine(idioma As Integer, libro As Integer, capitulo As Integer, versiculos As String, resultados As cResultados) As Boolean
+            If m_Biblia Is Nothing Then Return False
+            Return BibleEngine.Consultar(m_Biblia, libro, capitulo, versiculos, resultados)
         End Function
 
     End Class

@@ -49,4 +49,36 @@ Public Class Comunicaciones
         Return False
     End Function
 
+    Public Enum eTipoProxy
+        Automatico
+        Manual
+        Manual_NT
+    End Enum
+
+    ''' <summary>
+    ''' Downloads url into destino through the proxy chosen (the system's; or ip:puerto, with the user's own
+    ''' credentials for Manual_NT); no file is left when it fails.
+    ''' </summary>
+    Public Shared Function downloadFile(url As String, destino As String, usuario As String, clave As String, agente As String, tipoProxy As eTipoProxy, ipProxy As String, puertoProxy As String) As Boolean
+        Dim temporal As String = destino & ".descarga"
+        Try
+            Using cliente As New WebClient
+                cliente.Headers(HttpRequestHeader.UserAgent) = agente
+                If usuario.Length > 0 Then cliente.Credentials = New NetworkCredential(usuario, clave)
+                If tipoProxy <> eTipoProxy.Automatico AndAlso ipProxy.Length > 0 Then
+                    Dim proxy As New WebProxy(ipProxy, CInt(Val(puertoProxy)))
+                    proxy.UseDefaultCredentials = tipoProxy = eTipoProxy.Manual_NT
+                    cliente.Proxy = proxy
+                End If
+                cliente.DownloadFile(url, temporal)
+            End Using
+            IO.File.Copy(temporal, destino, True)
+            Return True
+        Catch ex As Exception
+            Return False
+        Finally
+            IO.File.Delete(temporal)
+        End Try
+    End Function
+
 End Class

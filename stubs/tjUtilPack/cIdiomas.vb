@@ -40,4 +40,32 @@ Public Class cIdiomas
         Return Claves(idioma)
     End Function
 
+    ''' <summary>The caption of WT Library's command that extracts the texts of a list, in its language.</summary>
+    Public Shared Function CadenaExtraerTextos(idioma As eIdioma) As String
+        Select Case idioma
+            Case eIdioma.Inglés : Return "Extract Texts"
+            Case eIdioma.Francés : Return "Extraire les textes"
+            Case eIdioma.Portugués : Return "Extrair textos"
+            Case eIdioma.Alemán : Return "Texte extrahieren"
+            Case eIdioma.Italiano : Return "Estrai testi"
+            Case eIdioma.Holandés : Return "Teksten extraheren"
+            Case eIdioma.Rumano : Return "Extrage textele"
+            Case Else : Return "Extraer textos"
+        End Select
+    End Function
+
+    ''' <summary>The caption of WT Library's "select and paste" command, in its language.</summary>
+    Public Shared Function CadenaSeleccionarYPegar(idioma As eIdioma) As String
+        Select Case idioma
+            Case eIdioma.Inglés : Return "Select and Paste"
+            Case eIdioma.Francés : Return "Sélectionner et coller"
+            Case eIdioma.Portugués : Return "Selecionar e colar"
+            Case eIdioma.Alemán : Return "Auswählen und einfügen"
+            Case eIdioma.Italiano : Return "Seleziona e incolla"
+            Case eIdioma.Holandés : Return "Selecteren en plakken"
+            Case eIdioma.Rumano : Return "Selectează și lipește"
+            Case Else : Return "Seleccionar y pegar"
+        End Select
+    End Function
+
 End Class
