@@ -5,10 +5,6 @@ Imports Xunit
 
 Public Class FrmMainTests
 
-    Private Shared Sub Llamar(obj As Object, metodo As String, ParamArray args() As Object)
-        obj.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
-    End Sub
-
     ''' <summary>The page that the form's own PrintPage handler draws, on a white 100 dpi A4 bitmap.</summary>
     Private Shared Function Pagina(f As frmMain, recuadro As Boolean) As Bitmap
         f.GuardarDatosPantalla()
@@ -110,15 +106,10 @@ Public Class FrmMainTests
     Public Sub AcercaDeMuestraElPrograma()
         Dim texto As String = Nothing
         Using f As New frmMain
-            Dim reloj As New Timer With {.Interval = 100}
-            AddHandler reloj.Tick, Sub()
-                                       For Each a As Form In Application.OpenForms.OfType(Of tjUtilPack.Windows.frmAcercaDe).ToList
-                                           reloj.Stop()
-                                           texto = a.Text
-                                           a.Close()
-                                       Next
-                                   End Sub
-            reloj.Start()
+            AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
+                                                          texto = a.Text
+                                                          a.Close()
+                                                      End Sub)
             Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)
         End Using
         Assert.Contains("tjTarjetas", texto)

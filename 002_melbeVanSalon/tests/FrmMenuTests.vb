@@ -9,25 +9,6 @@ Public Class FrmMenuTests
         File.Delete(cFormatoTexto.NombreFichConfig)
     End Sub
 
-    ''' <summary>Runs accion on the first open form whose type is named nombre once it shows up (for modal dialogs).</summary>
-    Private Shared Sub AlAbrir(nombre As String, accion As Action(Of Form))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.GetType.Name = nombre AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(f)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
-    Private Shared Sub Llamar(obj As Object, metodo As String, ParamArray args() As Object)
-        obj.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(obj, args)
-    End Sub
-
     Private Shared Function Lista() As frmMenu
         Dim f As New frmMenu
         f.Show()

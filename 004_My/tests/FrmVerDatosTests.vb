@@ -83,16 +83,11 @@ Public Class FrmVerDatosTests
     Public Sub AcercaDeMuestraElPrograma()
         Dim texto As String = Nothing
         Using f As New frmVerDatos
-            Dim reloj As New Timer With {.Interval = 100}
-            AddHandler reloj.Tick, Sub()
-                                       For Each a As Form In Application.OpenForms.OfType(Of tjUtilPack.Windows.frmAcercaDe).ToList
-                                           reloj.Stop()
-                                           texto = a.Text
-                                           a.Close()
-                                       Next
-                                   End Sub
-            reloj.Start()
-            GetType(frmVerDatos).GetMethod("AcercaDe_LinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+            AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
+                                                          texto = a.Text
+                                                          a.Close()
+                                                      End Sub)
+            Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)
         End Using
         Assert.Contains("tjAtlas", texto)
     End Sub

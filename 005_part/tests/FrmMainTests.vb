@@ -19,21 +19,6 @@ Public Class FrmMainTests
         File.WriteAllText(Path.Combine(mEspanol2024, "otra_202405.pdf"), "")
     End Sub
 
-    ''' <summary>Runs accion on the first open form whose type is named nombre once it shows up (for modal dialogs).</summary>
-    Private Shared Sub AlAbrir(nombre As String, accion As Action(Of Form))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.GetType.Name = nombre AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(f)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
     Private Shared Function Revistas(f As frmMain) As String()
         Dim raiz As TreeNode = f.twvPublicaciones.Nodes(0)
         Return (From idioma As TreeNode In raiz.Nodes, año As TreeNode In idioma.Nodes, revista As TreeNode In año.Nodes

@@ -66,21 +66,6 @@ Public Class FrmMenuTests
         mServidor.Stop()
     End Sub
 
-    ''' <summary>Runs accion on the first open form whose type is named nombre once it shows up (for modal dialogs).</summary>
-    Private Shared Sub AlAbrir(nombre As String, accion As Action(Of Form))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.GetType.Name = nombre AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(f)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
     Private Shared Function Grupos(f As frmMenu) As String()
         Return f.twvPublicaciones.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text.Split("["c)(0).Trim & ": " & String.Join(", ", n.Nodes.Cast(Of TreeNode).Select(Function(h) h.Text.Split("["c)(0).Trim))).ToArray()
     End Function

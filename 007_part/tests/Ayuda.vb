@@ -26,29 +26,6 @@ Module Ayuda
         File.WriteAllLines(Path.Combine(Ruta.Biblias, nombre), lineas.Select(Function(l) l.Replace("|", vbTab)))
     End Sub
 
-    Public Sub Llamar(obj As Object, metodo As String, ParamArray args() As Object)
-        obj.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
-    End Sub
-
-    ''' <summary>Runs accion on the first open form whose type or title is nombre once it shows up (for modal dialogs).</summary>
-    Public Sub AlAbrir(nombre As String, accion As Action(Of Form))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If (f.GetType.Name = nombre OrElse f.Text = nombre) AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(f)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
-    Public Sub Responder(respuesta As DialogResult)
-        AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = respuesta)
-    End Sub
-
     Public Function Textos(lista As ListBox) As String()
         Return lista.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray()
     End Function

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>What the tests of tjLectura share: data files as the program reads them, and driving its forms.</summary>
 Module Ayuda
@@ -17,29 +16,6 @@ Module Ayuda
             Next
             File.WriteAllText(Path.Combine(tjUtilPack.Ruta.DatosVarios, "Lectura_" & plan & ".txt"), txt.ToString)
         Next
-    End Sub
-
-    Public Function Ctl(Of T As Control)(f As Control, nombre As String) As T
-        Return CType(f.Controls.Find(nombre, True)(0), T)
-    End Function
-
-    Public Sub Llamar(obj As Object, metodo As String, ParamArray args() As Object)
-        obj.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
-    End Sub
-
-    ''' <summary>Runs accion on the first open form of type T once it shows up (for modal dialogs).</summary>
-    Public Sub AlAbrir(Of T As Form)(accion As Action(Of T))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If TypeOf f Is T AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(CType(f, T))
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
     End Sub
 
     Public Function Dia(f As Form, lista As String) As String()

@@ -46,21 +46,6 @@ Public Class FrmMainTests
         File.Delete(Path.Combine(Ruta.Raiz, "Espanol.lng"))
     End Sub
 
-    ''' <summary>Runs accion on the first open form whose type is named nombre once it shows up (for modal dialogs).</summary>
-    Private Shared Sub AlAbrir(nombre As String, accion As Action(Of Form))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.GetType.Name = nombre AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(f)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
     Private Shared Function Texto(f As FrmMain) As String
         Return f.txtTextos.RichTextBox1.Text.Replace(vbCr, "").Trim
     End Function

@@ -7,21 +7,6 @@ Public Class Form1Tests
         Return CType(GetType(Form1).GetField("m_Acumulado", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), TimeSpan)
     End Function
 
-    ''' <summary>Runs accion on the first open form of type T once it shows up (for modal dialogs).</summary>
-    Private Shared Sub AlAbrir(Of T As Form)(accion As Action(Of T))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If TypeOf f Is T AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(CType(f, T))
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
     <Fact>
     Public Sub ElCronometroAcumulaEntreParadas()
         Using f As New Form1
@@ -92,7 +77,7 @@ Public Class Form1Tests
                                                                                     a.Close()
                                                                                     c.Close()
                                                                                 End Sub)
-                                      c.GetType().GetMethod("AcercaDe_LinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {Nothing, Nothing})
+                                      Llamar(c, "AcercaDe_LinkClicked", Nothing, Nothing)
                                   End Sub)
             f.btnExpandir.PerformClick()
             f.Close()

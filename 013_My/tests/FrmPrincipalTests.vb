@@ -7,21 +7,6 @@ Public Class FrmPrincipalTests
         File.Delete(cFormatoTexto.NombreFichConfig)
     End Sub
 
-    ''' <summary>Runs accion on the first open form of type T once it shows up (for modal dialogs).</summary>
-    Private Shared Sub AlAbrir(Of T As Form)(accion As Action(Of T))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If TypeOf f Is T AndAlso f.Visible Then
-                                           reloj.Stop()
-                                           accion(CType(f, T))
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
     <Fact>
     Public Sub ArrancaEnLaVentanaPrincipalYConservaSuSitio()
         AlAbrir(Of frmPrincipal)(Sub(f)

@@ -1,0 +1,39 @@
+Imports System.Reflection
+
+''' <summary>What the tests of every program share: reaching a form's private handlers and answering its modal dialogs.</summary>
+Public Module Comun
+
+    ''' <summary>Runs accion on the first open form whose type or title is nombre once it shows up (for modal dialogs).</summary>
+    Public Sub AlAbrir(nombre As String, accion As Action(Of Form))
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If (f.GetType.Name = nombre OrElse f.Text = nombre) AndAlso f.Visible Then
+                                           reloj.Stop()
+                                           accion(f)
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
+    End Sub
+
+    Public Sub AlAbrir(Of T As Form)(accion As Action(Of T))
+        AlAbrir(GetType(T).Name, Sub(f) accion(CType(f, T)))
+    End Sub
+
+    ''' <summary>Answers the next message box.</summary>
+    Public Sub Responder(respuesta As DialogResult)
+        AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = respuesta)
+    End Sub
+
+    ''' <summary>Calls a method that the object keeps private, such as a form's handler.</summary>
+    Public Sub Llamar(obj As Object, metodo As String, ParamArray args() As Object)
+        obj.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
+    End Sub
+
+    Public Function Ctl(Of T As Control)(f As Control, nombre As String) As T
+        Return CType(f.Controls.Find(nombre, True)(0), T)
+    End Function
+
+End Module
