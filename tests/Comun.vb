@@ -32,6 +32,36 @@ Public Module Comun
         obj.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
     End Sub
 
+    ''' <summary>The title of the About box that mostrar opens; the box is closed again.</summary>
+    Public Function TituloAcercaDe(mostrar As Action) As String
+        Dim titulo As String = Nothing
+        AlAbrir("frmAcercaDe", Sub(a)
+                                   titulo = a.Text
+                                   a.Close()
+                               End Sub)
+        mostrar()
+        Return titulo
+    End Function
+
+    ''' <summary>
+    ''' Starts a program twice through its Main: the first time its window (type ventana) is put at sitio and closed;
+    ''' returns where the second start shows it.
+    ''' </summary>
+    Public Function SitioTrasDosArranques(ventana As String, main As Action, sitio As Rectangle) As Rectangle
+        Dim visto As Rectangle
+        AlAbrir(ventana, Sub(f)
+                             f.Bounds = sitio
+                             f.Close()
+                         End Sub)
+        main()
+        AlAbrir(ventana, Sub(f)
+                             visto = f.Bounds
+                             f.Close()
+                         End Sub)
+        main()
+        Return visto
+    End Function
+
     Public Function Ctl(Of T As Control)(f As Control, nombre As String) As T
         Return CType(f.Controls.Find(nombre, True)(0), T)
     End Function

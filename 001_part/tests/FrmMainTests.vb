@@ -104,15 +104,9 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub AcercaDeMuestraElPrograma()
-        Dim texto As String = Nothing
         Using f As New frmMain
-            AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
-                                                          texto = a.Text
-                                                          a.Close()
-                                                      End Sub)
-            Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)
+            Assert.Contains("tjTarjetas", TituloAcercaDe(Sub() Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)))
         End Using
-        Assert.Contains("tjTarjetas", texto)
     End Sub
 
 End Class

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports melbeVanSalon
 Imports Xunit
 
@@ -99,15 +98,9 @@ Public Class FrmMenuTests
 
     <Fact>
     Public Sub AcercaDeMuestraElPrograma()
-        Dim texto As String = Nothing
         Using f As New frmMenu
-            AlAbrir("frmAcercaDe", Sub(a)
-                                       texto = a.Text
-                                       a.Close()
-                                   End Sub)
-            f.mnuAcercaDe.PerformClick()
+            Assert.Contains("melbeVanSalon", TituloAcercaDe(Sub() f.mnuAcercaDe.PerformClick()))
         End Using
-        Assert.Contains("melbeVanSalon", texto)
     End Sub
 
 End Class

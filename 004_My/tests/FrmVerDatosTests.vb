@@ -81,15 +81,9 @@ Public Class FrmVerDatosTests
 
     <Fact>
     Public Sub AcercaDeMuestraElPrograma()
-        Dim texto As String = Nothing
         Using f As New frmVerDatos
-            AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
-                                                          texto = a.Text
-                                                          a.Close()
-                                                      End Sub)
-            Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)
+            Assert.Contains("tjAtlas", TituloAcercaDe(Sub() Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)))
         End Using
-        Assert.Contains("tjAtlas", texto)
     End Sub
 
 End Class

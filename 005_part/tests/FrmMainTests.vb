@@ -71,15 +71,9 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub AcercaDeMuestraElPrograma()
-        Dim texto As String = Nothing
         Using f As New frmMain
-            AlAbrir("frmAcercaDe", Sub(a)
-                                       texto = a.Text
-                                       a.Close()
-                                   End Sub)
-            f.GetType().GetMethod("AcercaDe_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+            Assert.Contains("tjVisorPDF", TituloAcercaDe(Sub() Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)))
         End Using
-        Assert.Contains("tjVisorPDF", texto)
     End Sub
 
 End Class

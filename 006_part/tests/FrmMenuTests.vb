@@ -134,15 +134,9 @@ Public Class FrmMenuTests
 
     <Fact>
     Public Sub AcercaDeMuestraElPrograma()
-        Dim texto As String = Nothing
         Using f As New frmMenu
-            AlAbrir("frmAcercaDe", Sub(a)
-                                       texto = a.Text
-                                       a.Close()
-                                   End Sub)
-            f.GetType().GetMethod("AcercaDe_LinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+            Assert.Contains("tjUpdate", TituloAcercaDe(Sub() Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)))
         End Using
-        Assert.Contains("tjUpdate", texto)
     End Sub
 
 End Class

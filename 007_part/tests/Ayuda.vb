@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Net
-Imports System.Reflection
 Imports tjUtilPack
 
 ''' <summary>What the tests of tjbiblos share: two small translations, the form's hidden handlers and its dialogs.</summary>

@@ -194,7 +194,6 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub ConfiguracionCambiaElFormatoYAcercaDe()
-        Dim acercaDe As String = Nothing
         Using f As frmMain = Abrir()
             AlAbrir("frmConfig", Sub(c)
                                      Dim config = CType(c, Windows.frmConfig)
@@ -210,14 +209,9 @@ Public Class FrmMainTests
             caja.Select(caja.Text.IndexOf("16 Porque"), 5)
             Assert.Equal(20, caja.SelectionFont.Size)
             Assert.True(caja.SelectionFont.Italic)
-            AlAbrir("frmAcercaDe", Sub(a)
-                                       acercaDe = a.Text
-                                       a.Close()
-                                   End Sub)
-            Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)
+            Assert.Contains("tjBiblos", TituloAcercaDe(Sub() Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)))
             f.Close()
         End Using
-        Assert.Contains("tjBiblos", acercaDe)
     End Sub
 
 End Class

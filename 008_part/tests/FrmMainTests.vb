@@ -101,15 +101,9 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub AcercaDeMuestraElPrograma()
-        Dim texto As String = Nothing
         Using f As New FrmMain
-            AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
-                                                          texto = a.Text
-                                                          a.Close()
-                                                      End Sub)
-            Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)
+            Assert.Contains("tjLectura", TituloAcercaDe(Sub() Llamar(f, "AcercaDe_LinkClicked", Nothing, Nothing)))
         End Using
-        Assert.Contains("tjLectura", texto)
     End Sub
 
 End Class

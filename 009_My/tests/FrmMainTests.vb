@@ -155,17 +155,11 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub SalirGuardaElSitioYAcercaDe()
-        Dim texto As String = Nothing
         Using f As frmMain = Abrir()
-            AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
-                                                          texto = a.Text
-                                                          a.Close()
-                                                      End Sub)
-            f.mnuAcercaDe.PerformClick()
+            Assert.Contains("tjMenu", TituloAcercaDe(Sub() f.mnuAcercaDe.PerformClick()))
             f.Bounds = New Rectangle(150, 120, 260, 180)
             f.mnuSalir.PerformClick()
         End Using
-        Assert.Contains("tjMenu", texto)
         Using f As frmMain = Abrir()
             Assert.Equal(New Rectangle(150, 120, 260, 180), f.Bounds)
         End Using

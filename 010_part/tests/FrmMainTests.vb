@@ -150,7 +150,6 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub ConfiguracionSeGuardaYAcercaDe()
-        Dim acercaDe As String = Nothing
         Using f As FrmMain = Abrir()
             AlAbrir("frmConfig", Sub(c)
                                      Dim config = CType(c, Windows.frmConfig)
@@ -160,14 +159,9 @@ Public Class FrmMainTests
                                      config.btnGuardar.PerformClick()
                                  End Sub)
             f.mnuConfiguracion.PerformClick()
-            AlAbrir("frmAcercaDe", Sub(a)
-                                       acercaDe = a.Text
-                                       a.Close()
-                                   End Sub)
-            f.mnuAcercaDe.PerformClick()
+            Assert.Contains("tjExtractor", TituloAcercaDe(Sub() f.mnuAcercaDe.PerformClick()))
             f.Close()
         End Using
-        Assert.Contains("tjExtractor", acercaDe)
         Assert.Equal("2", New ConfigXml(Windows.frmConfig.NombreFichConfig).GetValue("Proxy", "Tipo", ""))
         Using f As FrmMain = Abrir()
             Assert.Equal(3, f.cbOpciones.SelectedIndex)

@@ -69,31 +69,15 @@ Public Class FrmExaminandoTests
 
     <Fact>
     Public Sub LaVentanaConservaPosicionYTamano()
-        AlAbrir(Of frmExaminando)(Sub(f)
-                                      f.Bounds = New Rectangle(130, 90, 640, 520)
-                                      f.Close()
-                                  End Sub)
-        cMain.Main()
-        Dim visto As Rectangle
-        AlAbrir(Of frmExaminando)(Sub(f)
-                                      visto = f.Bounds
-                                      f.Close()
-                                  End Sub)
-        cMain.Main()
-        Assert.Equal(New Rectangle(130, 90, 640, 520), visto)
+        Dim sitio As New Rectangle(130, 90, 640, 520)
+        Assert.Equal(sitio, SitioTrasDosArranques("frmExaminando", AddressOf cMain.Main, sitio))
     End Sub
 
     <Fact>
     Public Sub AcercaDeMuestraElPrograma()
-        Dim texto As String = Nothing
         Using f As New frmExaminando
-            AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
-                                                          texto = a.Text
-                                                          a.Close()
-                                                      End Sub)
-            Llamar(f, "LinkLabel1_LinkClicked", Nothing, Nothing)
+            Assert.Contains("tjExaminando", TituloAcercaDe(Sub() Llamar(f, "LinkLabel1_LinkClicked", Nothing, Nothing)))
         End Using
-        Assert.Contains("tjExaminando", texto)
     End Sub
 
 End Class

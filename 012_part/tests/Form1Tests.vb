@@ -72,12 +72,8 @@ Public Class Form1Tests
         Using f As New Form1
             f.Show()
             AlAbrir(Of frmConfig)(Sub(c)
-                                      AlAbrir(Of tjUtilPack.Windows.frmAcercaDe)(Sub(a)
-                                                                                    texto = a.Text
-                                                                                    a.Close()
-                                                                                    c.Close()
-                                                                                End Sub)
-                                      Llamar(c, "AcercaDe_LinkClicked", Nothing, Nothing)
+                                      texto = TituloAcercaDe(Sub() Llamar(c, "AcercaDe_LinkClicked", Nothing, Nothing))
+                                      c.Close()
                                   End Sub)
             f.btnExpandir.PerformClick()
             f.Close()

@@ -9,18 +9,8 @@ Public Class FrmPrincipalTests
 
     <Fact>
     Public Sub ArrancaEnLaVentanaPrincipalYConservaSuSitio()
-        AlAbrir(Of frmPrincipal)(Sub(f)
-                                     f.Bounds = New Rectangle(140, 70, 520, 330)
-                                     f.Close()
-                                 End Sub)
-        cMain.Main()
-        Dim visto As Rectangle
-        AlAbrir(Of frmPrincipal)(Sub(f)
-                                     visto = f.Bounds
-                                     f.Close()
-                                 End Sub)
-        cMain.Main()
-        Assert.Equal(New Rectangle(140, 70, 520, 330), visto)
+        Dim sitio As New Rectangle(140, 70, 520, 330)
+        Assert.Equal(sitio, SitioTrasDosArranques("frmPrincipal", AddressOf cMain.Main, sitio))
     End Sub
 
     <Fact>

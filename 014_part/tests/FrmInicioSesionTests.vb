@@ -107,18 +107,8 @@ Public Class FrmInicioSesionTests
 
     <Fact>
     Public Sub LaVentanaConservaPosicionYTamano()
-        AlAbrir("frmInicioSesion", Sub(f)
-                                       f.Bounds = New Rectangle(110, 60, 700, 500)
-                                       f.Close()
-                                   End Sub)
-        cMain.Main()
-        Dim visto As Rectangle
-        AlAbrir("frmInicioSesion", Sub(f)
-                                       visto = f.Bounds
-                                       f.Close()
-                                   End Sub)
-        cMain.Main()
-        Assert.Equal(New Rectangle(110, 60, 700, 500), visto)
+        Dim sitio As New Rectangle(110, 60, 700, 500)
+        Assert.Equal(sitio, SitioTrasDosArranques("frmInicioSesion", AddressOf cMain.Main, sitio))
     End Sub
 
 End Class
