@@ -34,17 +34,7 @@ Public Class Comunicaciones
     ''' <summary>Downloads a file from url, else from urlAlternativa, into destino; no file is left when both fail.</summary>
     Public Shared Function DescargarLista(url As String, urlAlternativa As String, destino As String) As Boolean
         For Each direccion As String In {url, urlAlternativa}
-            Dim temporal As String = destino & ".descarga"
-            Try
-                Using cliente As New WebClient
-                    cliente.DownloadFile(direccion, temporal)
-                End Using
-                IO.File.Copy(temporal, destino, True)
-                Return True
-            Catch ex As Exception
-            Finally
-                IO.File.Delete(temporal)
-            End Try
+            If downloadFile(direccion, destino, "", "", "", eTipoProxy.Automatico, "", "") Then Return True
         Next
         Return False
     End Function
@@ -63,7 +53,7 @@ Public Class Comunicaciones
         Dim temporal As String = destino & ".descarga"
         Try
             Using cliente As New WebClient
-                cliente.Headers(HttpRequestHeader.UserAgent) = agente
+                If agente.Length > 0 Then cliente.Headers(HttpRequestHeader.UserAgent) = agente
                 If usuario.Length > 0 Then cliente.Credentials = New NetworkCredential(usuario, clave)
                 If tipoProxy <> eTipoProxy.Automatico AndAlso ipProxy.Length > 0 Then
                     Dim proxy As New WebProxy(ipProxy, CInt(Val(puertoProxy)))
