@@ -1,3 +1,4 @@
+Imports System.Net
 Imports System.Reflection
 
 ''' <summary>What the tests of every program share: reaching a form's private handlers and answering its modal dialogs.</summary>
@@ -67,3 +68,55 @@ Public Module Comun
     End Function
 
 End Module
+
+''' <summary>
+''' A web stand-in on this machine for one test: serves Ficheros (path, content), answering ranges so that
+''' downloads can resume; TJUTILPACK_WEB points the programs at it.
+''' </summary>
+Public Class ServidorWeb
+    Implements IDisposable
+
+    Public ReadOnly Ficheros As New Dictionary(Of String, Byte())
+    Public ReadOnly Direccion As String
+    Private ReadOnly mServidor As New HttpListener
+
+    Public Sub New()
+        Direccion = "http://127.0.0.1:" & New Random().Next(20000, 40000)
+        mServidor.Prefixes.Add(Direccion & "/")
+        mServidor.Start()
+        Environment.SetEnvironmentVariable("TJUTILPACK_WEB", Direccion)
+        Threading.Tasks.Task.Run(AddressOf Servir)
+    End Sub
+
+    Public Sub Poner(ruta As String, texto As String)
+        Ficheros(ruta) = Text.Encoding.UTF8.GetBytes(texto)
+    End Sub
+
+    Private Sub Servir()
+        Try
+            While mServidor.IsListening
+                Dim peticion As HttpListenerContext = mServidor.GetContext()
+                Dim datos() As Byte = Nothing
+                If Not Ficheros.TryGetValue(peticion.Request.Url.AbsolutePath, datos) Then
+                    peticion.Response.StatusCode = 404
+                Else
+                    Dim desde As Integer = 0
+                    Dim rango As String = peticion.Request.Headers("Range")
+                    If rango IsNot Nothing Then
+                        desde = CInt(rango.Replace("bytes=", "").Split("-"c)(0))
+                        peticion.Response.StatusCode = 206
+                    End If
+                    peticion.Response.ContentLength64 = datos.Length - desde
+                    peticion.Response.OutputStream.Write(datos, desde, datos.Length - desde)
+                End If
+                peticion.Response.Close()
+            End While
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mServidor.Stop()
+    End Sub
+
+End Class

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net
 Imports System.Reflection
 Imports tjUtilPack
 Imports Xunit
@@ -7,8 +6,7 @@ Imports Xunit
 Public Class FrmMenuTests
     Implements IDisposable
 
-    Private ReadOnly mServidor As New HttpListener
-    Private ReadOnly mFicheros As New Dictionary(Of String, Byte())
+    Private ReadOnly mWeb As ServidorWeb
     Private ReadOnly mMes As String = Date.Today.ToString("yyyyMM")
 
     ''' <summary>A web stand-in on this machine (with ranges, for resuming) and its catalogue; nothing downloaded yet.</summary>
@@ -17,53 +15,26 @@ Public Class FrmMenuTests
             Directory.Delete(carpeta, True)
         Next
         Ruta.CrearRutas()
-        Dim puerto As Integer = New Random().Next(20000, 40000)
-        Dim web As String = "http://127.0.0.1:" & puerto
-        mServidor.Prefixes.Add(web & "/")
-        mServidor.Start()
-        Environment.SetEnvironmentVariable("TJUTILPACK_WEB", web)
-        mFicheros("/update/descargas.txt") = Text.Encoding.UTF8.GetBytes(String.Join(vbLf, {
+        mWeb = New ServidorWeb
+        Dim web As String = mWeb.Direccion
+        mWeb.Poner("/update/descargas.txt", String.Join(vbLf, {
             "S@Español", "E@English",
             "[PDFREVISTAS]", web & "/f/", "w@Atalaya PDF@w_{0}_{1}.pdf",
             "[TJBIBLOS]", web & "/f/", "NM.bbl@Nuevo Mundo@NM.zip", "RV.bbl@Reina-Valera@RV.bbl"}))
-        mFicheros("/f/w_S_" & mMes & ".pdf") = Text.Encoding.UTF8.GetBytes(New String("p"c, 40000))
-        mFicheros("/f/RV.bbl") = Text.Encoding.UTF8.GetBytes("RV" & vbTab & "Reina-Valera")
+        mWeb.Poner("/f/w_S_" & mMes & ".pdf", New String("p"c, 40000))
+        mWeb.Poner("/f/RV.bbl", "RV" & vbTab & "Reina-Valera")
         Using zip As New MemoryStream
             Using escritor As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(zip)
                 escritor.PutNextEntry(New ICSharpCode.SharpZipLib.Zip.ZipEntry("NM.bbl"))
                 Dim datos() As Byte = Text.Encoding.UTF8.GetBytes("NM" & vbTab & "Nuevo Mundo")
                 escritor.Write(datos, 0, datos.Length)
             End Using
-            mFicheros("/f/NM.zip") = zip.ToArray()
+            mWeb.Ficheros("/f/NM.zip") = zip.ToArray()
         End Using
-        Threading.Tasks.Task.Run(AddressOf Servir)
-    End Sub
-
-    Private Sub Servir()
-        Try
-            While mServidor.IsListening
-                Dim peticion As HttpListenerContext = mServidor.GetContext()
-                Dim datos() As Byte = Nothing
-                If Not mFicheros.TryGetValue(peticion.Request.Url.AbsolutePath, datos) Then
-                    peticion.Response.StatusCode = 404
-                Else
-                    Dim desde As Integer = 0
-                    Dim rango As String = peticion.Request.Headers("Range")
-                    If rango IsNot Nothing Then
-                        desde = CInt(rango.Replace("bytes=", "").Split("-"c)(0))
-                        peticion.Response.StatusCode = 206
-                    End If
-                    peticion.Response.ContentLength64 = datos.Length - desde
-                    peticion.Response.OutputStream.Write(datos, desde, datos.Length - desde)
-                End If
-                peticion.Response.Close()
-            End While
-        Catch ex As Exception
-        End Try
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        mServidor.Stop()
+        mWeb.Dispose()
     End Sub
 
     Private Shared Function Grupos(f As frmMenu) As String()
@@ -76,7 +47,7 @@ Public Class FrmMenuTests
             Assert.Equal({"English", "Español"}, f.cbIdioma.Items.Cast(Of Object).Select(Function(i) i.ToString))
             Assert.Equal("Español", f.cbIdioma.Text)
         End Using
-        mServidor.Stop()
+        mWeb.Dispose()
         File.Delete(Path.Combine(Ruta.Temporales, "descargas.txt"))
         Using f As New frmMenu
             Assert.Equal(21, f.cbIdioma.Items.Count)
@@ -98,7 +69,7 @@ Public Class FrmMenuTests
     <Fact>
     Public Sub DescargarReanudaDescomprimeYColoca()
         Dim pdf As String = "w_S_" & mMes & ".pdf"
-        File.WriteAllBytes(Path.Combine(Ruta.Temporales, pdf), mFicheros("/f/" & pdf).Take(10000).ToArray())
+        File.WriteAllBytes(Path.Combine(Ruta.Temporales, pdf), mWeb.Ficheros("/f/" & pdf).Take(10000).ToArray())
         Using f As New frmMenu
             f.Show()
             f.btnActualizarLista.PerformClick()
@@ -112,7 +83,7 @@ Public Class FrmMenuTests
             Assert.Empty(f.twvPublicaciones.Nodes)
             f.Close()
         End Using
-        Assert.Equal(mFicheros("/f/" & pdf), File.ReadAllBytes(Path.Combine(Ruta.PDFRevistas, "S", Date.Today.ToString("yyyy"), pdf)))
+        Assert.Equal(mWeb.Ficheros("/f/" & pdf), File.ReadAllBytes(Path.Combine(Ruta.PDFRevistas, "S", Date.Today.ToString("yyyy"), pdf)))
         Assert.Equal("NM" & vbTab & "Nuevo Mundo", File.ReadAllText(Path.Combine(Ruta.Biblias, "NM.bbl")))
         Assert.Equal("RV" & vbTab & "Reina-Valera", File.ReadAllText(Path.Combine(Ruta.Biblias, "RV.bbl")))
         Assert.Empty(Directory.GetFiles(Ruta.Temporales).Where(Function(n) Not n.EndsWith("descargas.txt")))

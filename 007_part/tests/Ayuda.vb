@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net
 Imports tjUtilPack
 
 ''' <summary>What the tests of tjbiblos share: two small translations, the form's hidden handlers and its dialogs.</summary>
@@ -33,28 +32,6 @@ Module Ayuda
         Dim f As New frmMain
         f.Show()
         Return f
-    End Function
-
-    ''' <summary>A web stand-in on this machine serving one file under one path, for one request.</summary>
-    Public Function Servir(rutaWeb As String, contenido As String) As HttpListener
-        Dim puerto As Integer = New Random().Next(20000, 40000)
-        Dim servidor As New HttpListener
-        servidor.Prefixes.Add("http://127.0.0.1:" & puerto & "/")
-        servidor.Start()
-        Environment.SetEnvironmentVariable("TJUTILPACK_WEB", "http://127.0.0.1:" & puerto)
-        Threading.Tasks.Task.Run(Sub()
-                                     Try
-                                         While servidor.IsListening
-                                             Dim peticion As HttpListenerContext = servidor.GetContext()
-                                             Dim datos() As Byte = Text.Encoding.UTF8.GetBytes(contenido)
-                                             peticion.Response.StatusCode = If(peticion.Request.Url.AbsolutePath = rutaWeb, 200, 404)
-                                             If peticion.Response.StatusCode = 200 Then peticion.Response.OutputStream.Write(datos, 0, datos.Length)
-                                             peticion.Response.Close()
-                                         End While
-                                     Catch ex As Exception
-                                     End Try
-                                 End Sub)
-        Return servidor
     End Function
 
 End Module

@@ -26,9 +26,9 @@ Public Class FrmMainTests
         Using f As frmMain = Abrir()
             f.cbTipoListaTextos.SelectedIndex = 2
             Dim fichero As String = "ls" & CType(f.cbSemana.SelectedItem, ListItem).Valor & ".txt"
-            Using servidor = Servir("/listas2/" & fichero, "00Semana" & vbLf & "6701 Lectura" & vbLf & "01001:1-2" & vbLf)
+            Using web As New ServidorWeb
+                web.Poner("/listas2/" & fichero, "00Semana" & vbLf & "6701 Lectura" & vbLf & "01001:1-2" & vbLf)
                 f.btnBuscarLista.PerformClick()
-                servidor.Stop()
             End Using
             Assert.Equal({"Semana", "- 01 Lectura -", "Génesis 001:1-2"}, Textos(f.lstListaTextos))
             File.WriteAllText(Path.Combine(Ruta.Listas, fichero), "43003:16" & vbLf)

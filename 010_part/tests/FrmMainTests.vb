@@ -1,13 +1,11 @@
 Imports System.IO
-Imports System.Net
 Imports tjUtilPack
 Imports Xunit
 
 Public Class FrmMainTests
     Implements IDisposable
 
-    Private ReadOnly mServidor As New HttpListener
-    Private ReadOnly mFicheros As New Dictionary(Of String, String)
+    Private ReadOnly mWeb As New ServidorWeb
 
     ''' <summary>A web stand-in on this machine, a personal list, one local translation and no settings.</summary>
     Public Sub New()
@@ -19,30 +17,11 @@ Public Class FrmMainTests
         File.Delete(Windows.frmConfig.NombreFichConfig)
         File.WriteAllLines(Path.Combine(Ruta.ListasPersonales, "mia.txt"), {"00Semana", "6701 Lectura", "01001:1-2", "43003:16"})
         File.WriteAllLines(Path.Combine(Ruta.Biblias, "RV.bbl"), {"RV" & vbTab & "Reina-Valera", "1" & vbTab & "1" & vbTab & "1" & vbTab & "En el principio.", "43" & vbTab & "3" & vbTab & "16" & vbTab & "De tal manera amó Dios al mundo."})
-        mFicheros("/biblias/E.bbl") = "NW" & vbLf & "43" & vbTab & "3" & vbTab & "16" & vbTab & "For God loved the world so much."
-        Dim puerto As Integer = New Random().Next(20000, 40000)
-        mServidor.Prefixes.Add("http://127.0.0.1:" & puerto & "/")
-        mServidor.Start()
-        Environment.SetEnvironmentVariable("TJUTILPACK_WEB", "http://127.0.0.1:" & puerto)
-        Threading.Tasks.Task.Run(Sub()
-                                     Try
-                                         While mServidor.IsListening
-                                             Dim peticion As HttpListenerContext = mServidor.GetContext()
-                                             Dim texto As String = Nothing
-                                             peticion.Response.StatusCode = If(mFicheros.TryGetValue(peticion.Request.Url.AbsolutePath, texto), 200, 404)
-                                             If texto IsNot Nothing Then
-                                                 Dim datos() As Byte = Text.Encoding.UTF8.GetBytes(texto)
-                                                 peticion.Response.OutputStream.Write(datos, 0, datos.Length)
-                                             End If
-                                             peticion.Response.Close()
-                                         End While
-                                     Catch ex As Exception
-                                     End Try
-                                 End Sub)
+        mWeb.Poner("/biblias/E.bbl", "NW" & vbLf & "43" & vbTab & "3" & vbTab & "16" & vbTab & "For God loved the world so much.")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        mServidor.Stop()
+        mWeb.Dispose()
         File.Delete(Path.Combine(Ruta.Raiz, "Espanol.lng"))
     End Sub
 
@@ -86,7 +65,7 @@ Public Class FrmMainTests
     Public Sub LeerListaDeInternetYBorrarLaErronea()
         Using f As FrmMain = Abrir()
             Dim fichero As String = "li" & CType(f.cbSemana.SelectedItem, ListItem).Valor & ".txt"
-            mFicheros("/listas2/" & fichero) = "6701 Estudio" & vbLf & "43003:16"
+            mWeb.Poner("/listas2/" & fichero, "6701 Estudio" & vbLf & "43003:16")
             f.cbTipo.SelectedIndex = 1
             f.cbOpciones.SelectedIndex = 2
             f.cbIdiomas.SelectedIndex = 1
