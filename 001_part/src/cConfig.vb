@@ -1,19 +1,17 @@
-''' <summary>
-''' Posiciones de la tarjeta en milímetros: el recuadro desde la esquina de la hoja,
-''' el nombre y la congregación desde la esquina del recuadro.
-''' </summary>
+'Posiciones de la tarjeta en milímetros: el recuadro desde la esquina de la hoja,
+'el nombre y la congregación desde la esquina del recuadro.
 Public Class cConfig
     Public RecuadroPosX, RecuadroPosY, RecuadroAncho, RecuadroAlto As Integer
     Public NombrePosX, NombrePosY, CongregacionPosX, CongregacionPosY As Single
 
-    ''' <summary>Punto de la hoja donde se imprime el nombre.</summary>
+    'Punto de la hoja donde se imprime el nombre
     Public ReadOnly Property Nombre As PointF
         Get
             Return New PointF(RecuadroPosX + NombrePosX, RecuadroPosY + NombrePosY)
         End Get
     End Property
 
-    ''' <summary>Punto de la hoja donde se imprime la congregación.</summary>
+    'Punto de la hoja donde se imprime la congregación
     Public ReadOnly Property Congregacion As PointF
         Get
             Return New PointF(RecuadroPosX + CongregacionPosX, RecuadroPosY + CongregacionPosY)

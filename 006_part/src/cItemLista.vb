@@ -1,4 +1,4 @@
-''' <summary>Una publicacion o fichero del catalogo que se puede descargar.</summary>
+'Una publicacion o fichero del catalogo que se puede descargar
 Public Class cItemLista
     Implements IComparable(Of cItemLista)
 

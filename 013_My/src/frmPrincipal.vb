@@ -1,17 +1,12 @@
-''' <summary>Ventana principal: el texto, con el formato guardado, y el menú para cambiar ese formato.</summary>
+'Ventana principal: el texto, con el formato guardado, y el menú para cambiar ese formato.
 Public Class frmPrincipal
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents txtTexto As New TextBox With {.Multiline = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Vertical}
-    Friend WithEvents mnuFormato As New MenuItem("Formato")
 
     Public Sub New()
         MyBase.New()
-        Me.Text = "tjIlustraciones"
-        Me.StartPosition = FormStartPosition.Manual
-        Me.Size = New Size(600, 400)
-        Me.Menu = New MainMenu(New MenuItem() {mnuFormato})
-        Me.Controls.Add(txtTexto)
+
+        'El Diseñador de Windows Forms requiere esta llamada.
+        InitializeComponent()
+
         AplicarFormato()
     End Sub
 

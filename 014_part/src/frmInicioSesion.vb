@@ -1,46 +1,21 @@
-Imports System.Reflection
+Imports cMain
 
-''' <summary>
-''' Ventana de inicio: usuarios y años de servicio; del elegido, sus informes diarios,
-''' sus metas mensuales y su nota, y el gráfico.
-''' </summary>
+'Ventana de inicio: usuarios y años de servicio; del abierto, sus informes diarios,
+'sus metas mensuales y su nota, y el gráfico.
 Public Class frmInicioSesion
-    Inherits System.Windows.Forms.Form
-
-    Friend lstUsuarios As New ListBox With {.Dock = DockStyle.Left, .Width = 200}
-    Friend txtUsuario As New TextBox With {.Width = 120}
-    Friend txtAñoServicio As New TextBox With {.Width = 80, .Text = Date.Today.AddMonths(-8).Year & "_" & Date.Today.AddMonths(4).Year}
-    Friend WithEvents btnCrear As New Button With {.Text = "Crear", .AutoSize = True}
-    Friend WithEvents btnBorrar As New Button With {.Text = "Borrar", .AutoSize = True}
-    Friend WithEvents btnAbrir As New Button With {.Text = "Abrir", .AutoSize = True}
-    Friend WithEvents btnGrabar As New Button With {.Text = "Grabar", .AutoSize = True}
-    Friend WithEvents btnGrafico As New Button With {.Text = "Gráfico", .AutoSize = True}
-    Friend dgvInforme As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False}
-    Friend dgvMeta As New DataGridView With {.Dock = DockStyle.Bottom, .Height = 150, .AllowUserToAddRows = False}
-    Friend txtNota As New TextBox With {.Dock = DockStyle.Bottom, .Height = 60, .Multiline = True}
 
     'Usuario_AñoServicio abierto
     Private m_Abierto As String
 
     Public Sub New()
         MyBase.New()
-        Me.Text = "TimeJW"
-        Me.StartPosition = FormStartPosition.Manual
-        Me.Size = New Size(900, 600)
-        Dim barra As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
-        barra.Controls.AddRange(New Control() {New Label With {.Text = "Usuario", .AutoSize = True}, txtUsuario,
-            New Label With {.Text = "Año de servicio", .AutoSize = True}, txtAñoServicio, btnCrear, btnBorrar, btnAbrir, btnGrabar, btnGrafico})
-        Me.Controls.AddRange(New Control() {dgvInforme, dgvMeta, txtNota, lstUsuarios, barra})
-        Columnas(dgvInforme, GetType(cMain.Informe))
-        Columnas(dgvMeta, GetType(cMain.Meta))
-        LeerLista()
-    End Sub
 
-    Private Sub Columnas(ByVal Rejilla As DataGridView, ByVal Tipo As Type)
-        For Each Campo As FieldInfo In Tipo.GetFields()
-            Rejilla.Columns.Add(Campo.Name, Campo.Name)
-        Next
-        Rejilla.Columns(0).ReadOnly = True
+        'El Diseñador de Windows Forms requiere esta llamada.
+        InitializeComponent()
+
+        'Año de servicio actual: de septiembre a agosto
+        txtAñoServicio.Text = Date.Today.AddMonths(-8).Year & "_" & Date.Today.AddMonths(4).Year
+        LeerLista()
     End Sub
 
     Private Sub LeerLista()
@@ -50,22 +25,68 @@ Public Class frmInicioSesion
         lstUsuarios.Items.AddRange(Usuarios.ToArray())
     End Sub
 
-    'Una fila de la rejilla por cada registro con fecha
-    Private Sub Mostrar(Of T)(ByVal Rejilla As DataGridView, ByVal Datos() As T)
-        Rejilla.Rows.Clear()
-        For Each Dato As T In Datos
-            Dim Valores = GetType(T).GetFields().Select(Function(c) c.GetValue(Dato)).ToArray()
-            If CDate(Valores(0)) <> Nothing Then Rejilla.Rows.Add(Valores)
+    'Una fila por cada dia del año abierto
+    Private Sub MostrarInforme()
+        Dim NumDia As Integer
+        dgvInforme.Rows.Clear()
+        For NumDia = 0 To 366
+            If m_Informe(NumDia).Fecha = Nothing Then Exit For
+            With m_Informe(NumDia)
+                dgvInforme.Rows.Add(.Fecha, .Horas, .Minutos, .RS_Revistas, .Revisitas, .Libros, .Folletos, .Estudio, .Tratados, .Obser1, .Libre1, .Libre2, .Libre3, .Libre4, .Libre5)
+            End With
+        Next NumDia
+    End Sub
+
+    'Una fila por cada mes del año abierto
+    Private Sub MostrarMeta()
+        Dim NumMes As Integer
+        dgvMeta.Rows.Clear()
+        For NumMes = 0 To 11
+            If m_Meta(NumMes).Mes = Nothing Then Exit For
+            With m_Meta(NumMes)
+                dgvMeta.Rows.Add(.Mes, .Horas, .RS_Revistas, .Revisitas, .Libros, .Folletos, .Estudio, .Tratados, .Libre1, .Libre2, .Libre3, .Libre4, .Libre5)
+            End With
+        Next NumMes
+    End Sub
+
+    'Las filas vuelven a los dias en el mismo orden: las filas no se pueden borrar
+    Private Sub RecogerInforme()
+        For Each Fila As DataGridViewRow In dgvInforme.Rows
+            With m_Informe(Fila.Index)
+                .Horas = Fila.Cells(colHoras.Index).Value & ""
+                .Minutos = Fila.Cells(colMinutos.Index).Value & ""
+                .RS_Revistas = Fila.Cells(colRevistas.Index).Value & ""
+                .Revisitas = Fila.Cells(colRevisitas.Index).Value & ""
+                .Libros = Fila.Cells(colLibros.Index).Value & ""
+                .Folletos = Fila.Cells(colFolletos.Index).Value & ""
+                .Estudio = Fila.Cells(colEstudios.Index).Value & ""
+                .Tratados = Fila.Cells(colTratados.Index).Value & ""
+                .Obser1 = Fila.Cells(colObservaciones.Index).Value & ""
+                .Libre1 = Fila.Cells(colLibre1.Index).Value & ""
+                .Libre2 = Fila.Cells(colLibre2.Index).Value & ""
+                .Libre3 = Fila.Cells(colLibre3.Index).Value & ""
+                .Libre4 = Fila.Cells(colLibre4.Index).Value & ""
+                .Libre5 = Fila.Cells(colLibre5.Index).Value & ""
+            End With
         Next
     End Sub
 
-    Private Sub Recoger(Of T)(ByVal Rejilla As DataGridView, ByVal Datos() As T)
-        For Each Fila As DataGridViewRow In Rejilla.Rows
-            Dim Caja As ValueType = CType(CObj(Datos(Fila.Index)), ValueType)
-            For Each Campo As FieldInfo In GetType(T).GetFields().Skip(1)
-                Campo.SetValue(Caja, CStr(Fila.Cells(Campo.Name).Value & ""))
-            Next
-            Datos(Fila.Index) = CType(CObj(Caja), T)
+    Private Sub RecogerMeta()
+        For Each Fila As DataGridViewRow In dgvMeta.Rows
+            With m_Meta(Fila.Index)
+                .Horas = Fila.Cells(colMetaHoras.Index).Value & ""
+                .RS_Revistas = Fila.Cells(colMetaRevistas.Index).Value & ""
+                .Revisitas = Fila.Cells(colMetaRevisitas.Index).Value & ""
+                .Libros = Fila.Cells(colMetaLibros.Index).Value & ""
+                .Folletos = Fila.Cells(colMetaFolletos.Index).Value & ""
+                .Estudio = Fila.Cells(colMetaEstudios.Index).Value & ""
+                .Tratados = Fila.Cells(colMetaTratados.Index).Value & ""
+                .Libre1 = Fila.Cells(colMetaLibre1.Index).Value & ""
+                .Libre2 = Fila.Cells(colMetaLibre2.Index).Value & ""
+                .Libre3 = Fila.Cells(colMetaLibre3.Index).Value & ""
+                .Libre4 = Fila.Cells(colMetaLibre4.Index).Value & ""
+                .Libre5 = Fila.Cells(colMetaLibre5.Index).Value & ""
+            End With
         Next
     End Sub
 
@@ -76,6 +97,13 @@ Public Class frmInicioSesion
 
     Private Sub btnBorrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBorrar.Click
         If lstUsuarios.SelectedItem Is Nothing Then Exit Sub
+        'Si se borra el año abierto, ya no queda nada abierto
+        If lstUsuarios.SelectedItem = m_Abierto Then
+            m_Abierto = Nothing
+            dgvInforme.Rows.Clear()
+            dgvMeta.Rows.Clear()
+            txtNota.Text = ""
+        End If
         cFunciones.Borrar_Usuario(lstUsuarios.SelectedItem)
         LeerLista()
     End Sub
@@ -87,15 +115,17 @@ Public Class frmInicioSesion
         cFunciones.Informe_Leer(m_Abierto)
         cFunciones.Meta_Leer(m_Abierto)
         cFunciones.Nota_Leer(m_Abierto, Nota)
-        Mostrar(dgvInforme, cMain.m_Informe)
-        Mostrar(dgvMeta, cMain.m_Meta)
+        MostrarInforme()
+        MostrarMeta()
+        'La nota se graba con un salto de linea al final, que no es parte de ella
+        If Nota.EndsWith(Environment.NewLine) Then Nota = Nota.Substring(0, Nota.Length - Environment.NewLine.Length)
         txtNota.Text = Nota
     End Sub
 
     Private Sub btnGrabar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGrabar.Click
         If m_Abierto Is Nothing Then Exit Sub
-        Recoger(dgvInforme, cMain.m_Informe)
-        Recoger(dgvMeta, cMain.m_Meta)
+        RecogerInforme()
+        RecogerMeta()
         cFunciones.Informe_Grabar(m_Abierto)
         cFunciones.Meta_Grabar(m_Abierto)
         cFunciones.Nota_Grabar(m_Abierto, txtNota.Text)

@@ -67,10 +67,10 @@ Public Class FrmInicioSesionTests
             f.btnAbrir.PerformClick()
             Assert.Equal(365, f.dgvInforme.Rows.Count)
             Assert.Equal(12, f.dgvMeta.Rows.Count)
-            f.dgvInforme.Rows(2).Cells("Horas").Value = "3"
-            f.dgvInforme.Rows(2).Cells("Obser1").Value = "Mañana"
-            f.dgvMeta.Rows(0).Cells("Horas").Value = "50"
-            f.txtNota.Text = "Nota del año"
+            f.dgvInforme.Rows(2).Cells("colHoras").Value = "3"
+            f.dgvInforme.Rows(2).Cells("colObservaciones").Value = "Mañana"
+            f.dgvMeta.Rows(0).Cells("colMetaHoras").Value = "50"
+            f.txtNota.Text = "Nota del año" & Environment.NewLine & "segunda línea"
             f.btnGrabar.PerformClick()
             f.Close()
         End Using
@@ -82,12 +82,57 @@ Public Class FrmInicioSesionTests
             f.Show()
             f.lstUsuarios.SelectedItem = "Ana_2024_2025"
             f.btnAbrir.PerformClick()
-            Assert.Equal("3", f.dgvInforme.Rows(2).Cells("Horas").Value)
-            Assert.Equal("Mañana", f.dgvInforme.Rows(2).Cells("Obser1").Value)
-            Assert.Equal("50", f.dgvMeta.Rows(0).Cells("Horas").Value)
-            Assert.Equal("Nota del año", f.txtNota.Text.TrimEnd)
+            Assert.Equal("3", f.dgvInforme.Rows(2).Cells("colHoras").Value)
+            Assert.Equal("Mañana", f.dgvInforme.Rows(2).Cells("colObservaciones").Value)
+            Assert.Equal("50", f.dgvMeta.Rows(0).Cells("colMetaHoras").Value)
+            Assert.Equal("Nota del año" & Environment.NewLine & "segunda línea", f.txtNota.Text)
+            Assert.Equal(New Date(2024, 9, 1).ToString("MMMM yyyy"), f.dgvMeta.Rows(0).Cells("colMes").FormattedValue)
+            ' opening and saving unchanged leaves the files as they are
+            Dim antes() As Byte = File.ReadAllBytes(Path.Combine(Ruta.Informes, "Ana_2024_2025.not"))
+            f.btnGrabar.PerformClick()
+            Assert.Equal(antes, File.ReadAllBytes(Path.Combine(Ruta.Informes, "Ana_2024_2025.not")))
+            Assert.Equal(dias, File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2024_2025.txt")))
             f.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub BorrarElAñoAbiertoNoDejaNadaQueGrabar()
+        Using f As New frmInicioSesion
+            f.Show()
+            Crear(f, "Ana", "2024_2025")
+            f.lstUsuarios.SelectedItem = "Ana_2024_2025"
+            f.btnAbrir.PerformClick()
+            f.txtNota.Text = "Nota"
+            f.btnBorrar.PerformClick()
+            f.btnGrabar.PerformClick()
+            Assert.Empty(Directory.GetFiles(Ruta.Informes))
+            Assert.Equal(0, f.dgvInforme.Rows.Count + f.dgvMeta.Rows.Count)
+            Assert.Equal("", f.txtNota.Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LasFilasDelAñoNoSeBorran()
+        Using f As New frmInicioSesion
+            f.Show()
+            Crear(f, "Ana", "2024_2025")
+            f.lstUsuarios.SelectedItem = "Ana_2024_2025"
+            f.btnAbrir.PerformClick()
+            f.dgvInforme.Rows(5).Cells("colHoras").Value = "5"
+            f.dgvMeta.Rows(5).Cells("colMetaHoras").Value = "40"
+            For Each rejilla As DataGridView In {f.dgvInforme, f.dgvMeta}
+                rejilla.Rows(1).Selected = True
+                Llamar(rejilla, "ProcessDeleteKey", Keys.Delete)
+            Next
+            f.btnGrabar.PerformClick()
+            f.Close()
+        End Using
+        ' each value stays on its own day and month
+        Dim dias() As String = File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2024_2025.txt"))
+        Assert.StartsWith("20240906·5·", dias(5))
+        Assert.StartsWith("202502·40·", File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2024_2025.met"))(5))
     End Sub
 
     <Fact>
