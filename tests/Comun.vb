@@ -28,6 +28,17 @@ Public Module Comun
         AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = respuesta)
     End Sub
 
+    ''' <summary>Runs accion, answering the message box that it shows with OK; returns that message.</summary>
+    Public Function Aviso(accion As Action) As String
+        Dim texto As String = Nothing
+        AlAbrir("MessageBoxForm", Sub(m)
+                                      texto = CStr(m.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m))
+                                      m.DialogResult = DialogResult.OK
+                                  End Sub)
+        accion()
+        Return texto
+    End Function
+
     ''' <summary>Calls a method that the object keeps private, such as a form's handler.</summary>
     Public Sub Llamar(obj As Object, metodo As String, ParamArray args() As Object)
         obj.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)

@@ -228,6 +228,7 @@ Partial Public Class frmVerDatos
                    0, height, PictureBox1.Width, height)
         Graphic.DrawLine(New Pen(Color.Black), _
                    punto, 0, punto, PictureBox1.Height)
+        Application.DoEvents()
 
         For reps = 0 To 2
             For width = 10 To 30 Step 10
@@ -236,6 +237,7 @@ Partial Public Class frmVerDatos
 
                 Graphic.DrawEllipse(New Pen(Color.Black), _
                              punto, height, width, width)
+                Application.DoEvents()
                 System.Threading.Thread.Sleep(70)
             Next
 
@@ -245,6 +247,7 @@ Partial Public Class frmVerDatos
 
                 Graphic.DrawEllipse(New Pen(Color.Red), _
                              punto, height, width, width)
+                Application.DoEvents()
                 System.Threading.Thread.Sleep(70)
             Next
 

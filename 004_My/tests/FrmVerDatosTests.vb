@@ -73,8 +73,29 @@ Public Class FrmVerDatosTests
             Next
             Assert.Equal("Jerusalén (Israel)", f.cbLugares.Text)
             f.TabControl1.SelectedIndex = 1
+            ' the red circles around Jerusalén (300, 200) must reach the screen while they blink
+            Dim rojo As Boolean = False
+            Dim factor As Double = CDbl(GetType(frmVerDatos).GetField("m_FactorAncho", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+            Dim reloj As New Timer With {.Interval = 10}
+            AddHandler reloj.Tick, Sub()
+                                       If rojo Then Return
+                                       Dim zona As Rectangle = f.PictureBox1.RectangleToScreen(New Rectangle(CInt(300 * factor) - 20, CInt(200 * factor) - 20, 40, 40))
+                                       Using pantalla As New Bitmap(zona.Width, zona.Height)
+                                           Using g As Graphics = Graphics.FromImage(pantalla)
+                                               g.CopyFromScreen(zona.Location, Point.Empty, zona.Size)
+                                           End Using
+                                           Dim datos As Imaging.BitmapData = pantalla.LockBits(New Rectangle(Point.Empty, zona.Size), Imaging.ImageLockMode.ReadOnly, Imaging.PixelFormat.Format32bppArgb)
+                                           Dim pixeles(zona.Width * zona.Height - 1) As Integer
+                                           Runtime.InteropServices.Marshal.Copy(datos.Scan0, pixeles, 0, pixeles.Length)
+                                           pantalla.UnlockBits(datos)
+                                           rojo = rojo OrElse pixeles.Contains(Color.Red.ToArgb)
+                                       End Using
+                                   End Sub
+            reloj.Start()
             f.btnSeñalar.PerformClick()
+            reloj.Stop()
             Assert.Equal(0, f.TabControl1.SelectedIndex)
+            Assert.True(rojo)
             f.Close()
         End Using
     End Sub

@@ -1002,7 +1002,7 @@ Public Class frmMenu
             entrada.Close()
             md5Hash = md5Crypto.Hash
             For Each hash In md5Hash
-                golpe.Append(String.Format("{0:X1}", hash))
+                golpe.Append(String.Format("{0:X2}", hash))
             Next hash
         Catch ex As Exception
             golpe.Length = 0

@@ -92,15 +92,31 @@ Public Class FrmMenuTests
     <Fact>
     Public Sub ModoDesatendidoDescargaSusGruposYTermina()
         Dim programa As New ProcessStartInfo("mono", """" & Path.Combine(Ruta.Raiz, "tjupdate.exe") & """ /IEspañol /GtjBiblos") With {.UseShellExecute = False}
+        Dim termino As Boolean
         Using proceso As Process = Process.Start(programa)
-            For i As Integer = 1 To 100
-                If File.Exists(Path.Combine(Ruta.Biblias, "RV.bbl")) AndAlso File.Exists(Path.Combine(Ruta.Biblias, "NM.bbl")) Then Exit For
-                Threading.Thread.Sleep(200)
-            Next
-            If Not proceso.HasExited Then proceso.Kill()
+            ' with a group left to offer it ends by itself once its groups are in place
+            termino = proceso.WaitForExit(20000)
+            If Not termino Then proceso.Kill()
         End Using
+        Assert.True(termino)
         Assert.True(File.Exists(Path.Combine(Ruta.Biblias, "NM.bbl")))
+        Assert.True(File.Exists(Path.Combine(Ruta.Biblias, "RV.bbl")))
         Assert.Empty(Directory.GetFiles(Ruta.PDFRevistas, "*.pdf", SearchOption.AllDirectories))
+    End Sub
+
+    <Fact>
+    Public Sub UnFicheroVariosQueYaEstaNoSeOfreceOtraVez()
+        ' "tjupdate" has an MD5 with a byte below 10 hex; the catalogue gives it in 32 digits
+        File.WriteAllText(Path.Combine(Ruta.Raiz, "varios.txt"), "tjupdate")
+        mWeb.Poner("/update/descargas.txt", String.Join(vbLf, {"S@Español", "[VARIOS]", "varios.txt@Varios@varios.txt@" & mWeb.Direccion & "/f/@2f5ec1f7f871a600538810bc9e3afdb0"}))
+        mWeb.Poner("/f/varios.txt", "tjupdate")
+        Using f As New frmMenu
+            f.Show()
+            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.OK)
+            f.btnActualizarLista.PerformClick()
+            Assert.Empty(Grupos(f))
+            f.Close()
+        End Using
     End Sub
 
     <Fact>

@@ -17,8 +17,14 @@ Public Class FrmMainTests
         End Using
         File.Delete(Path.Combine(Ruta.Biblias, "NM.bbl"))
         File.Delete(Path.Combine(Ruta.Biblias, "RV.bbl"))
-        Responder(DialogResult.OK)
-        cMain.Main()
+        ' without translations it says so and ends with no window
+        Dim ventana As Boolean = False
+        AlAbrir("frmMain", Sub(v)
+                               ventana = True
+                               v.Close()
+                           End Sub)
+        Assert.Equal("No hay traducciones de la biblia disponibles", Aviso(AddressOf cMain.Main))
+        Assert.False(ventana)
     End Sub
 
     <Fact>

@@ -7,6 +7,7 @@ Public Class FrmMain
     Private m_FicheroINF As String = ""
     Private m_NumeroDeCampos As Integer = 0
     Private m_TotalDias As Integer = 1
+    Private m_Sitio As Rectangle
 
 #End Region
 
@@ -48,11 +49,16 @@ Public Class FrmMain
         'Solo si Width es mayor que cero
         If Width > 0 Then
             Me.StartPosition = FormStartPosition.Manual
-            Me.AutoScale = False
             Me.Top = Top
             Me.Left = Left
             Me.Size = New Size(Width, Height)
+            m_Sitio = Me.Bounds
         End If
+    End Sub
+
+    'Al cargar se escalan los controles y la ventana: se vuelve a poner el sitio guardado
+    Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If m_Sitio.Width > 0 Then Me.Bounds = m_Sitio
     End Sub
 
     Private Sub GrabarConfiguracion()
@@ -216,7 +222,7 @@ Public Class FrmMain
 
     Private Sub DiaSiguiente(ByVal SumaDia As Boolean)
         Try
-            If CDbl(txtNSemana.Text.Trim) < m_TotalDias Then
+            If CDbl(txtNSemana.Text.Trim) < m_TotalDias Or Not SumaDia Then
 
                 lvwAnterior.Items.Clear()
                 lvwActual.Items.Clear()

@@ -82,11 +82,13 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub LaVentanaConservaPosicionYTamano()
+    Public Sub LaVentanaConservaPosicionYTamanoConSusControles()
+        Dim controles As String
         Using f As New FrmMain
             f.Show()
             f.Bounds = New Rectangle(120, 80, 700, 450)
             Application.DoEvents()
+            controles = Sitios(f)
             f.Close()
         End Using
         Dim cfg As New tjUtilPack.ConfigXml(cFormatoTexto.NombreFichConfig)
@@ -95,7 +97,26 @@ Public Class FrmMainTests
             f.Show()
             Application.DoEvents()
             Assert.Equal(New Rectangle(120, 80, 700, 450), f.Bounds)
+            Assert.Equal(controles, Sitios(f))
             f.Close()
+        End Using
+    End Sub
+
+    Private Shared Function Sitios(f As FrmMain) As String
+        Return String.Join(" ", {"cbLectura", "Configuracion", "AcercaDe", "btnMostrar", "lvwActual"}.Select(Function(c) Ctl(Of Control)(f, c).Bounds.ToString))
+    End Function
+
+    <Fact>
+    Public Sub ElUltimoDiaDelPlanSeMuestra()
+        Using f As New FrmMain
+            f.Show()
+            Ctl(Of TextBox)(f, "txtNSemana").Text = "30"
+            Ctl(Of Button)(f, "btnSiguiente").PerformClick()
+            Assert.Equal("30", Ctl(Of TextBox)(f, "txtNSemana").Text)
+        End Using
+        Using f As New FrmMain
+            Assert.Equal({"Cronologica 30"}, Dia(f, "lvwActual"))
+            Assert.Equal("Cronologica 29", Dia(f, "lvwAnterior").Last)
         End Using
     End Sub
 

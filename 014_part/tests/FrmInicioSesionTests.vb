@@ -28,13 +28,7 @@ Public Class FrmInicioSesionTests
             Assert.StartsWith("20240831", dias(365))
             Assert.Equal(12, File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2023_2024.met")).Length)
             Assert.Equal({"Ana_2023_2024"}, f.lstUsuarios.Items.Cast(Of String))
-            Dim aviso As String = Nothing
-            AlAbrir("MessageBoxForm", Sub(m)
-                                          aviso = CStr(m.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m))
-                                          m.DialogResult = DialogResult.OK
-                                      End Sub)
-            Crear(f, "Ana", "2023_2024")
-            Assert.StartsWith("Ya existe el usuario", aviso)
+            Assert.StartsWith("Ya existe el usuario", Aviso(Sub() Crear(f, "Ana", "2023_2024")))
             Assert.Equal(366, File.ReadAllLines(Path.Combine(Ruta.Informes, "Ana_2023_2024.txt")).Length)
             f.Close()
         End Using
