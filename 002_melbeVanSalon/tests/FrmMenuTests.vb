@@ -87,10 +87,10 @@ Public Class FrmMenuTests
     Public Sub SalirPideConfirmacion()
         Using f As New frmMenu
             f.Show()
-            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.No)
+            Responder(DialogResult.No)
             f.mnuSalir.PerformClick()
             Assert.True(f.Visible)
-            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.Yes)
+            Responder(DialogResult.Yes)
             f.mnuSalir.PerformClick()
             Assert.False(f.Visible)
         End Using

@@ -41,10 +41,10 @@ Public Class FrmMainTests
         Using f As New frmMain
             f.Show()
             f.twvPublicaciones.SelectedNode = f.twvPublicaciones.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
-            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.No)
+            Responder(DialogResult.No)
             f.btnBorrar.PerformClick()
             Assert.True(File.Exists(pdf))
-            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.Yes)
+            Responder(DialogResult.Yes)
             f.btnBorrar.PerformClick()
             Assert.False(File.Exists(pdf))
             Assert.Equal({"Revistas En PDF/Español/2024/La Atalaya (estudio) 2024-03"}, Revistas(f))

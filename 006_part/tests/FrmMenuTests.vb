@@ -78,7 +78,7 @@ Public Class FrmMenuTests
                 f.GetType().GetMethod("twvPublicaciones_AfterCheck", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.twvPublicaciones, New TreeViewEventArgs(grupo, TreeViewAction.ByMouse)})
             Next
             Assert.True(f.twvPublicaciones.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).All(Function(n) n.Checked))
-            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.OK)
+            Responder(DialogResult.OK)
             f.btnDownload.PerformClick()
             Assert.Empty(f.twvPublicaciones.Nodes)
             f.Close()
@@ -112,7 +112,7 @@ Public Class FrmMenuTests
         mWeb.Poner("/f/varios.txt", "tjupdate")
         Using f As New frmMenu
             f.Show()
-            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.OK)
+            Responder(DialogResult.OK)
             f.btnActualizarLista.PerformClick()
             Assert.Empty(Grupos(f))
             f.Close()

@@ -72,7 +72,7 @@ Public Class FrmMainTests
             f.btnLeer.PerformClick()
             Assert.Equal("01 Estudio" & vbLf & "John 3:16", Texto(f))
             File.WriteAllText(Path.Combine(Ruta.Listas, fichero), "no es una lista")
-            AlAbrir("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.OK)
+            Responder(DialogResult.OK)
             f.btnLeer.PerformClick()
             Assert.False(File.Exists(Path.Combine(Ruta.Listas, fichero)))
             f.Close()
