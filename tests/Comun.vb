@@ -104,8 +104,8 @@ Public Class ServidorWeb
     End Sub
 
     Private Sub Servir()
-        Try
-            While mServidor.IsListening
+        While mServidor.IsListening
+            Try
                 Dim peticion As HttpListenerContext = mServidor.GetContext()
                 Dim datos() As Byte = Nothing
                 If Not Ficheros.TryGetValue(peticion.Request.Url.AbsolutePath, datos) Then
@@ -121,9 +121,9 @@ Public Class ServidorWeb
                     peticion.Response.OutputStream.Write(datos, desde, datos.Length - desde)
                 End If
                 peticion.Response.Close()
-            End While
-        Catch ex As Exception
-        End Try
+            Catch ex As Exception
+            End Try
+        End While
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -168,90 +168,105 @@ Partial Class frmInicioSesion
         Me.colFecha.HeaderText = "Fecha"
         Me.colFecha.Name = "colFecha"
         Me.colFecha.ReadOnly = True
+        Me.colFecha.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colFecha.Width = 80
         '
         'colHoras
         '
         Me.colHoras.HeaderText = "Horas"
         Me.colHoras.Name = "colHoras"
+        Me.colHoras.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colHoras.Width = 50
         '
         'colMinutos
         '
         Me.colMinutos.HeaderText = "Minutos"
         Me.colMinutos.Name = "colMinutos"
+        Me.colMinutos.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMinutos.Width = 55
         '
         'colRevistas
         '
         Me.colRevistas.HeaderText = "Revistas"
         Me.colRevistas.Name = "colRevistas"
+        Me.colRevistas.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colRevistas.Width = 60
         '
         'colRevisitas
         '
         Me.colRevisitas.HeaderText = "Revisitas"
         Me.colRevisitas.Name = "colRevisitas"
+        Me.colRevisitas.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colRevisitas.Width = 60
         '
         'colLibros
         '
         Me.colLibros.HeaderText = "Libros"
         Me.colLibros.Name = "colLibros"
+        Me.colLibros.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colLibros.Width = 50
         '
         'colFolletos
         '
         Me.colFolletos.HeaderText = "Folletos"
         Me.colFolletos.Name = "colFolletos"
+        Me.colFolletos.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colFolletos.Width = 55
         '
         'colEstudios
         '
         Me.colEstudios.HeaderText = "Estudios"
         Me.colEstudios.Name = "colEstudios"
+        Me.colEstudios.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colEstudios.Width = 55
         '
         'colTratados
         '
         Me.colTratados.HeaderText = "Tratados"
         Me.colTratados.Name = "colTratados"
+        Me.colTratados.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colTratados.Width = 60
         '
         'colObservaciones
         '
         Me.colObservaciones.HeaderText = "Observaciones"
         Me.colObservaciones.Name = "colObservaciones"
+        Me.colObservaciones.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colObservaciones.Width = 150
         '
         'colLibre1
         '
         Me.colLibre1.HeaderText = "Libre 1"
         Me.colLibre1.Name = "colLibre1"
+        Me.colLibre1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colLibre1.Width = 50
         '
         'colLibre2
         '
         Me.colLibre2.HeaderText = "Libre 2"
         Me.colLibre2.Name = "colLibre2"
+        Me.colLibre2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colLibre2.Width = 50
         '
         'colLibre3
         '
         Me.colLibre3.HeaderText = "Libre 3"
         Me.colLibre3.Name = "colLibre3"
+        Me.colLibre3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colLibre3.Width = 50
         '
         'colLibre4
         '
         Me.colLibre4.HeaderText = "Libre 4"
         Me.colLibre4.Name = "colLibre4"
+        Me.colLibre4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colLibre4.Width = 50
         '
         'colLibre5
         '
         Me.colLibre5.HeaderText = "Libre 5"
         Me.colLibre5.Name = "colLibre5"
+        Me.colLibre5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colLibre5.Width = 50
         '
         'dgvMeta
@@ -272,78 +287,91 @@ Partial Class frmInicioSesion
         Me.colMes.HeaderText = "Mes"
         Me.colMes.Name = "colMes"
         Me.colMes.ReadOnly = True
+        Me.colMes.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMes.Width = 110
         '
         'colMetaHoras
         '
         Me.colMetaHoras.HeaderText = "Horas"
         Me.colMetaHoras.Name = "colMetaHoras"
+        Me.colMetaHoras.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaHoras.Width = 50
         '
         'colMetaRevistas
         '
         Me.colMetaRevistas.HeaderText = "Revistas"
         Me.colMetaRevistas.Name = "colMetaRevistas"
+        Me.colMetaRevistas.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaRevistas.Width = 60
         '
         'colMetaRevisitas
         '
         Me.colMetaRevisitas.HeaderText = "Revisitas"
         Me.colMetaRevisitas.Name = "colMetaRevisitas"
+        Me.colMetaRevisitas.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaRevisitas.Width = 60
         '
         'colMetaLibros
         '
         Me.colMetaLibros.HeaderText = "Libros"
         Me.colMetaLibros.Name = "colMetaLibros"
+        Me.colMetaLibros.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaLibros.Width = 50
         '
         'colMetaFolletos
         '
         Me.colMetaFolletos.HeaderText = "Folletos"
         Me.colMetaFolletos.Name = "colMetaFolletos"
+        Me.colMetaFolletos.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaFolletos.Width = 55
         '
         'colMetaEstudios
         '
         Me.colMetaEstudios.HeaderText = "Estudios"
         Me.colMetaEstudios.Name = "colMetaEstudios"
+        Me.colMetaEstudios.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaEstudios.Width = 55
         '
         'colMetaTratados
         '
         Me.colMetaTratados.HeaderText = "Tratados"
         Me.colMetaTratados.Name = "colMetaTratados"
+        Me.colMetaTratados.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaTratados.Width = 60
         '
         'colMetaLibre1
         '
         Me.colMetaLibre1.HeaderText = "Libre 1"
         Me.colMetaLibre1.Name = "colMetaLibre1"
+        Me.colMetaLibre1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaLibre1.Width = 50
         '
         'colMetaLibre2
         '
         Me.colMetaLibre2.HeaderText = "Libre 2"
         Me.colMetaLibre2.Name = "colMetaLibre2"
+        Me.colMetaLibre2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaLibre2.Width = 50
         '
         'colMetaLibre3
         '
         Me.colMetaLibre3.HeaderText = "Libre 3"
         Me.colMetaLibre3.Name = "colMetaLibre3"
+        Me.colMetaLibre3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaLibre3.Width = 50
         '
         'colMetaLibre4
         '
         Me.colMetaLibre4.HeaderText = "Libre 4"
         Me.colMetaLibre4.Name = "colMetaLibre4"
+        Me.colMetaLibre4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaLibre4.Width = 50
         '
         'colMetaLibre5
         '
         Me.colMetaLibre5.HeaderText = "Libre 5"
         Me.colMetaLibre5.Name = "colMetaLibre5"
+        Me.colMetaLibre5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colMetaLibre5.Width = 50
         '
         'txtNota

@@ -108,7 +108,7 @@ Public Class FrmInicioSesionTests
     End Sub
 
     <Fact>
-    Public Sub LasFilasDelAñoNoSeBorran()
+    Public Sub LasFilasDelAñoNoSeBorranNiSeOrdenan()
         Using f As New frmInicioSesion
             f.Show()
             Crear(f, "Ana", "2024_2025")
@@ -119,6 +119,9 @@ Public Class FrmInicioSesionTests
             For Each rejilla As DataGridView In {f.dgvInforme, f.dgvMeta}
                 rejilla.Rows(1).Selected = True
                 Llamar(rejilla, "ProcessDeleteKey", Keys.Delete)
+                ' a click on the "Horas" header
+                Dim cabecera As Rectangle = rejilla.GetCellDisplayRectangle(1, -1, False)
+                Llamar(rejilla, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, cabecera.X + 5, cabecera.Y + 5, 0))
             Next
             f.btnGrabar.PerformClick()
             f.Close()
