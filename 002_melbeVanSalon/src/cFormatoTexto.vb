@@ -27,6 +27,7 @@ Public Class cFormatoTexto
             m_config.SetKeyValue("Config", "UltimosSegundos", Me.UltimosSegundos)
             m_config.Save()
         Catch ex As Exception
+            MsgBox("onGuardarConfig: " & ex.Message)
         End Try
     End Sub
     Public Sub OnLeerConfig()

@@ -122,7 +122,7 @@ Public Class frmMenu
             End If
 
             Dim strTexto As String
-            If CrDiff.Hours > 0 Then
+            If CrDiff.Hours <> 0 Then
                 strTexto = Math.Abs(CrDiff.Hours).ToString() & ":" & _
                                 Math.Abs(CrDiff.Minutes).ToString("00") & ":" & _
                                 Math.Abs(CrDiff.Seconds).ToString("00")
@@ -153,6 +153,7 @@ Public Class frmMenu
 
                 ' Look for the Max size for all Lines
                 Dim iSize As Integer = 700
+                If Me.m_Fuente IsNot Nothing Then Me.m_Fuente.Dispose()
                 Do
                     Me.m_Fuente = New Font("Arial", iSize, strFuente, GraphicsUnit.Pixel)
                     TextSize = Me.m_Lienzo.MeasureString(strTexto, _
@@ -182,13 +183,15 @@ Public Class frmMenu
             Dim bmpNuevo As Bitmap = New Bitmap(Me.Label1.Width, Me.Label1.Height)
             imgGrafico = Graphics.FromImage(bmpNuevo)
 
-            imgGrafico.FillRectangle(New SolidBrush(m_objFormatoTexto.ColorFondo(Estado)), Me.Label1.Bounds)
+            imgGrafico.FillRectangle(New SolidBrush(m_objFormatoTexto.ColorFondo(Estado)), Me.Label1.ClientRectangle)
             imgGrafico.DrawString(strTexto, Me.m_Fuente, New SolidBrush(m_objFormatoTexto.Color(Estado)), New RectangleF(0, 0, Me.Label1.ClientSize.Width, Me.Label1.ClientSize.Height), m_TipoString)
 
             Me.m_Lienzo.Dispose()
             Me.m_Lienzo = Nothing
             m_Lienzo = Me.Label1.CreateGraphics
             Me.m_Lienzo.DrawImage(bmpNuevo, 0, 0)
+            imgGrafico.Dispose()
+            bmpNuevo.Dispose()
 
         Catch ex As Exception
 

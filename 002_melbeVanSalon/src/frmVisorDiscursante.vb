@@ -43,6 +43,7 @@ Public Class frmVisorDiscursante
                 m_TipoString.Alignment = StringAlignment.Center
                 m_TipoString.LineAlignment = StringAlignment.Center
                 m_TipoString.Trimming = StringTrimming.Word
+                If m_Fuente IsNot Nothing Then m_Fuente.Dispose()
                 For i = 700 To 6 Step -2
                     m_Fuente = New Font("Arial", i, Style, GraphicsUnit.Pixel)
                     EspacioRequerido = m_Lienzo.MeasureString(Texto, m_Fuente, _
@@ -60,7 +61,7 @@ Public Class frmVisorDiscursante
                 Next
             End If
 
-            LienzoEscritura.FillRectangle(New SolidBrush(ColorFondo), Label1.Bounds)
+            LienzoEscritura.FillRectangle(New SolidBrush(ColorFondo), Label1.ClientRectangle)
 
             LienzoEscritura.DrawString(Texto, m_Fuente, New SolidBrush(Color), _
                                        New RectangleF(0, 0, Label1.ClientSize.Width, Label1.ClientSize.Height), m_TipoString)
@@ -68,6 +69,8 @@ Public Class frmVisorDiscursante
             m_Lienzo = Nothing
             m_Lienzo = Label1.CreateGraphics
             m_Lienzo.DrawImage(ImgBuff, 0, 0)
+            LienzoEscritura.Dispose()
+            ImgBuff.Dispose()
         Catch ex As Exception
 
         End Try

@@ -231,6 +231,7 @@ Public Class frmMain
                 Dim sCarpeta As String = Carpeta.Substring(lugar + 1).ToLower()
 
                 titulo = String.Empty
+                Idioma = String.Empty
                 If tipo = eTipoLinea.Revista Then
                     If sCarpeta.ToLower.StartsWith("wp") Then
                         titulo = " " + sCarpeta.Substring(2, 4) + "-" + sCarpeta.Substring(6, 2)
@@ -620,8 +621,10 @@ Public Class frmMain
     Private Sub TrackBar1_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles TrackBar1.MouseUp
         mReproductor.Pause()
         mReproductor.Position = TimeSpan.FromMilliseconds(TrackBar1.Value)
-        mReproductor.Play()
-        Timer1.Start()
+        If btnPlay.Text = "Pausa" Then
+            mReproductor.Play()
+            Timer1.Start()
+        End If
     End Sub
 
     Private Sub LimpiarReproductor()
@@ -707,6 +710,7 @@ Public Class frmMain
         Try
             System.Diagnostics.Process.Start(tjUtilPack.Ruta.Raiz + "/tjupdate.exe")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Actualizar")
 
         End Try
     End Sub

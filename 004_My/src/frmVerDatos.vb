@@ -289,7 +289,7 @@ Partial Public Class frmVerDatos
     Dim S As String
 
     Private Sub cbLugares_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cbLugares.KeyPress
-        If Char.IsLetterOrDigit(e.KeyChar) Then
+        If Char.IsLetterOrDigit(e.KeyChar) OrElse e.KeyChar = " "c Then
             S &= e.KeyChar
             If S.Length > 0 Then
                 Dim A As Integer = cbLugares.FindString(S)

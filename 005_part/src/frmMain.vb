@@ -153,23 +153,23 @@ Public Class frmMain
             llSubTipo = String.Empty
             If tmp.ToLower().StartsWith("w_f-st") Then
                 offset = tmp.Length - 12
-                llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
+                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
                 tmp = "w_f-st"
             ElseIf tmp.ToLower().StartsWith("w_f-lp-1") Then
                 offset = tmp.Length - 12
-                llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
+                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
                 tmp = "w_f-lp-1"
             ElseIf tmp.ToLower().StartsWith("w_f-lp-2") Then
                 offset = tmp.Length - 12
-                llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
+                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
                 tmp = "w_f-lp-2"
             ElseIf tmp.ToLower().StartsWith("wp") Then
                 offset = tmp.Length - 12
-                llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
+                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
                 tmp = "wp"
             ElseIf tmp.ToLower().StartsWith("g") Then
                 offset = tmp.Length - 10
-                llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
+                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
                 tmp = "g"
             End If
             If (mPublicaciones.ContainsKey(tmp)) Then
@@ -248,6 +248,7 @@ Public Class frmMain
         Try
             Process.Start(Ruta.Raiz + "/tjupdate.exe")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Actualizar")
         End Try
     End Sub
 

@@ -32,6 +32,12 @@ Public Class FrmMainTests
             File.WriteAllText(Path.Combine(mEspanol2024, "g_S_202407.pdf"), "")
             f.btnRecargar.PerformClick()
             Assert.Equal(3, Revistas(f).Length)
+            ' names too short to hold a date show without one
+            File.WriteAllText(Path.Combine(mEspanol2024, "g.pdf"), "")
+            File.WriteAllText(Path.Combine(mEspanol2024, "w_f-st.pdf"), "")
+            f.btnRecargar.PerformClick()
+            Assert.Contains("Revistas En PDF/Español/2024/¡Despertad!", Revistas(f))
+            Assert.Contains("Revistas En PDF/Español/2024/La Atalaya (estudio)", Revistas(f))
         End Using
     End Sub
 

@@ -166,7 +166,7 @@ Public Class frmMenu
             btnDownload.Enabled = True
             If mCancelar Then
                 lblInfoDescargaParcial.Text = "Descarga Cancelada"
-            Else
+            ElseIf mNumFicheros > 0 Then
                 lblInfoDescargaTotal.Text = "Descarga Completada " & (mTamañoTotal / (1024 * 1024)).ToString("#0.00 MB")
                 lblInfoDescargaParcial.Text = ""
             End If
@@ -234,6 +234,11 @@ Public Class frmMenu
 
                     ' Obtenemos la respuesta y leemos los datos
                     mResponse = mRequest.GetResponse
+                    'Si el servidor no atiende el rango manda el fichero entero: se escribe desde el principio
+                    If mFicheroLocal.Length > 0 AndAlso mResponse.StatusCode = HttpStatusCode.OK Then
+                        mFicheroLocal.Close()
+                        mFicheroLocal = New FileStream(FicheroDestino, FileMode.Create, FileAccess.Write, FileShare.None)
+                    End If
                     mStream = mResponse.GetResponseStream
 
                     bytesDescargados += mFicheroLocal.Length
@@ -264,7 +269,7 @@ Public Class frmMenu
                     End If
 
                 Catch ex As Exception
-
+                    MsgBox("Error al descargar " & item.Fichero & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Descargar Publicaciones")
                 Finally
                     If mFicheroLocal IsNot Nothing Then
                         mFicheroLocal.Flush()
@@ -319,6 +324,7 @@ Public Class frmMenu
             Catch sze As Exception
                 ' Fichero descargado incorrectamente
                 MessageBox.Show(sze.Message)
+                File.Delete(zipFic)
                 Exit Sub
             End Try
             If ficheroZip.TestArchive(True) = False Then
@@ -370,6 +376,9 @@ Public Class frmMenu
             If File.Exists(cualFichero) Then File.Delete(cualFichero)
             File.Delete(zipFic)
         Catch ex As Exception
+            If ficheroSalida IsNot Nothing Then ficheroSalida.Close()
+            If entradaBuffer IsNot Nothing Then entradaBuffer.Close()
+            If ficheroZip IsNot Nothing Then ficheroZip.Close()
             MsgBox("Error al descomprimir " & IO.Path.GetFileName(zipFic) & vbCrLf & ex.ToString)
         Finally
             btnStop.Enabled = True

@@ -90,6 +90,27 @@ Public Class FrmMenuTests
     End Sub
 
     <Fact>
+    Public Sub UnaDescargaFallidaSeAvisaYNoQuedaAMedias()
+        mWeb.Poner("/f/NM.zip", "no es un zip")
+        Using f As New frmMenu
+            f.Show()
+            f.btnActualizarLista.PerformClick()
+            Dim libro = Function(nombre As String) f.twvPublicaciones.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text.StartsWith(nombre))
+            ' a file gone from the server when it is downloaded
+            mWeb.Ficheros.Remove("/f/RV.bbl")
+            libro("Reina-Valera").Checked = True
+            Assert.StartsWith("Error al descargar RV.bbl", Aviso(AddressOf f.btnDownload.PerformClick))
+            Assert.False(File.Exists(Path.Combine(Ruta.Biblias, "RV.bbl")))
+            ' an archive that can't be opened is not kept as if it were complete
+            libro("Nuevo Mundo").Checked = True
+            Responder(DialogResult.OK)
+            f.btnDownload.PerformClick()
+            Assert.False(File.Exists(Path.Combine(Ruta.Temporales, "NM.zip")))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ModoDesatendidoDescargaSusGruposYTermina()
         Dim programa As New ProcessStartInfo("mono", """" & Path.Combine(Ruta.Raiz, "tjupdate.exe") & """ /IEspañol /GtjBiblos") With {.UseShellExecute = False}
         Dim termino As Boolean

@@ -378,7 +378,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        If Not IsNumeric(txtBusquedaCapitulo.Text.Trim) Then
+        If Not Integer.TryParse(txtBusquedaCapitulo.Text.Trim, Capitulo) Then
             MsgBox("El capitulo no es valido", MsgBoxStyle.Information, "Busqueda Texto")
             Exit Sub
         End If

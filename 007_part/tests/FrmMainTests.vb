@@ -134,6 +134,8 @@ Public Class FrmMainTests
             Responder(DialogResult.OK)
             f.btnBusquedaBuscar.PerformClick()
             Assert.Equal(1, f.lstBusqueda.Items.Count)
+            f.txtBusquedaCapitulo.Text = "3.5"
+            Assert.Equal("El capitulo no es valido", Aviso(AddressOf f.btnBusquedaBuscar.PerformClick))
             f.Close()
         End Using
     End Sub

@@ -154,6 +154,7 @@ Public Class FrmMain
             ListView1.AllowColumnReorder = False
             ListView1.FullRowSelect = True
         Catch ex As Exception
+            If Lector IsNot Nothing Then Lector.Close()
             MsgBox("InicializaListView: " & ex.ToString)
         End Try
     End Sub
@@ -321,6 +322,7 @@ Public Class FrmMain
             Lector.Close()
 
         Catch ex As Exception
+            If Lector IsNot Nothing Then Lector.Close()
             MsgBox("LeeRegistro: " & ex.ToString)
         End Try
 

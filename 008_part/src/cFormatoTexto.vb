@@ -68,7 +68,7 @@ Public Class cFormatoTexto
             m_config.Save()
 
         Catch ex As Exception
-
+            MsgBox("onGuardarConfig: " & ex.Message)
         End Try
     End Sub
     ''' <summary>

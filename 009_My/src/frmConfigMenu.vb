@@ -72,6 +72,7 @@ Public Class frmConfigMenu
         End If
         If (txtRutaImagen.Text.Trim <> "") AndAlso (Not IO.File.Exists(txtRutaImagen.Text.Trim)) Then
             MsgBox("El archivo " & txtRutaImagen.Text & " no existe." & vbCrLf & "Compruebe que ha proporcionado el nombre correcto del archivo")
+            Exit Sub
         End If
         m_Boton.Titulo = txtTitulo.Text.Trim
         m_Boton.Descripcion = txtDescripcion.Text.Trim

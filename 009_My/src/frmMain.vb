@@ -51,7 +51,7 @@ Partial Public Class frmMain
             Process.Start(_Datos.RutaEjecutable, _Datos.Parametros)
             If mnuEjecutarMiniAlEjecPrograma.Checked Then Me.Visible = False
         Catch exc As Exception
-
+            MsgBox(exc.Message)
         End Try
     End Sub
 
@@ -316,7 +316,7 @@ Partial Public Class frmMain
                     Process.Start(_Datos.RutaEjecutable, _Datos.Parametros)
                     If mnuEjecutarMiniAlEjecPrograma.Checked Then Me.Visible = False
                 Catch exc As Exception
-
+                    MsgBox(exc.Message)
                 End Try
         End Select
     End Sub
@@ -343,6 +343,7 @@ Partial Public Class frmMain
                 If nombreApp.IndexOf(" ") > -1 Then nombreApp = """" & nombreApp & """"
             End If
             newKey.SetValue(nombreClave, nombreApp)
+            newKey.Close()
             Return True
         Catch exc As Exception
             ' Manejar excepciones cuando no existe la clave especificada
@@ -357,6 +358,7 @@ Partial Public Class frmMain
         Try
             Dim newKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             newKey.DeleteValue(nombreClave, False)
+            newKey.Close()
             Return True
         Catch exc As Exception
             ' Manejar excepciones cuando no existe la clave especificada
@@ -468,6 +470,11 @@ Partial Public Class frmMain
                 Dim linea As String = _Leer.ReadLine()
                 Do While linea IsNot Nothing
                     Dim partes() As String = linea.Split("·"c)
+                    'Una linea mal formada se salta y se siguen leyendo los demas botones
+                    If partes.Length < 9 OrElse Not IsNumeric(partes(8)) Then
+                        linea = _Leer.ReadLine()
+                        Continue Do
+                    End If
                     DatosBoton = New cDatosBoton
                     DatosBoton.Titulo = partes(0).Trim
                     DatosBoton.Descripcion = partes(1).Trim
@@ -667,7 +674,7 @@ Partial Public Class frmMain
             Me.Visible = False
             Application.DoEvents()
         End If
-        Me.Timer1.Enabled = Me.Visible
+        Me.Timer1.Enabled = Me.Visible AndAlso mnuEjecutarMinimizado.Checked
     End Sub
 
     Private Sub frmMain_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate

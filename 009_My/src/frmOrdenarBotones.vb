@@ -77,8 +77,8 @@ Public Class frmOrdenarBotones
                 NewListViewI = New ListViewItem(m_ListaBotonesConfig.Item(i).Titulo.Trim)
                 NewListViewI.Checked = True
                 NewListViewI.SubItems.Add(m_ListaBotonesConfig.Item(i).Descripcion.Trim)
-                ListView1.Items.Add(NewListViewI)
             End If
+            ListView1.Items.Add(NewListViewI)
         Next
 
     End Sub

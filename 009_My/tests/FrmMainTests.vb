@@ -79,7 +79,8 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub UnBotonArrancaSuProgramaYLosAutomaticosAlEmpezar()
-        File.WriteAllLines(mMenu, {"Uno·Primero·programa.sh·-x 1·-inicio··N·S·0", "Dos·Segundo·programa.sh·-y 2···N·N·0"})
+        ' a blank line doesn't stop the buttons after it
+        File.WriteAllLines(mMenu, {"Uno·Primero·programa.sh·-x 1·-inicio··N·S·0", "", "Dos·Segundo·programa.sh·-y 2···N·N·0"})
         Using f As frmMain = Abrir()
             Assert.Equal("-inicio", Ejecutado())
             File.Delete(mSalida)
@@ -108,20 +109,21 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub OrdenarBotonesGuardaODescarta()
-        File.WriteAllLines(mMenu, {"A··programa.sh····N·N·0", "B··programa.sh····N·N·0"})
+        ' a button without a title is listed too, so each row moves its own button
+        File.WriteAllLines(mMenu, {"A··programa.sh····N·N·0", "··programa.sh····N·N·0", "B··programa.sh····N·N·0"})
         Using f As frmMain = Abrir()
             AlAbrir(Of frmOrdenarBotones)(Sub(o)
-                                              o.lvwElementos.Items(1).Selected = True
+                                              o.lvwElementos.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "B").Selected = True
                                               o.btnArriba.PerformClick()
                                               o.btnGrabar.PerformClick()
                                           End Sub)
             f.mnuOrdenarBotones.PerformClick()
-            Assert.Equal({"B", "A"}, Botones(f))
+            Assert.Equal({"A", "B", ""}, Botones(f))
             AlAbrir(Of frmOrdenarBotones)(Sub(o) o.btnSalir.PerformClick())
             f.mnuOrdenarBotones.PerformClick()
-            Assert.Equal({"B", "A"}, Botones(f))
+            Assert.Equal({"A", "B", ""}, Botones(f))
         End Using
-        Assert.Equal({"B", "A"}, File.ReadAllLines(mMenu).Select(Function(l) l.Split("·"c)(0)))
+        Assert.Equal({"A", "B", ""}, File.ReadAllLines(mMenu).Select(Function(l) l.Split("·"c)(0)))
     End Sub
 
     <Fact>

@@ -402,6 +402,7 @@ Public Class FrmMain
                     If Me.mMotorBiblia.Biblias.Count = 0 Then
                         MsgBox("No hay traducciones de la biblia disponibles")
                         cbIdiomas.Enabled = False
+                        cbIdiomas.Items.Clear()
                         mMotorBiblia = Nothing
                         Exit Select
                     End If

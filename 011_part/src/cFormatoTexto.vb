@@ -40,7 +40,7 @@ Public Class cFormatoTexto
          m_config.SetKeyValue("Config", "Comentario_Subrayado", Comentario_Subrayado)
          m_config.Save()
       Catch ex As Exception
-
+         MsgBox("onGuardarConfig: " & ex.Message)
       End Try
    End Sub
 

@@ -68,6 +68,8 @@ Public Class frmExaminando
             lbAño.Text = vlinea(0)
             lbTextoDelAño.Text = vlinea(1) & vbNewLine & vlinea(2)
 
+            lbTexto.Text = ""
+            lbComentario.Text = ""
 
             Do Until (linea Is Nothing)
                 If linea.StartsWith(strBuscadia) Then

@@ -134,7 +134,7 @@ Public Class Form1
                 Fuente = Nothing
                 fontsize -= 2
             End While
-            lienzo2.FillRectangle(New SolidBrush(Label1.BackColor), Label1.Bounds)
+            lienzo2.FillRectangle(New SolidBrush(Label1.BackColor), Label1.ClientRectangle)
             If (Not (m_Marca = New TimeSpan(0)) AndAlso (m_Marca < acumulado OrElse isnull = True)) Then
                 lienzo2.DrawString(proc, Fuente, New SolidBrush(Color.Red), New RectangleF(0, 0, Label1.ClientSize.Width, Label1.ClientSize.Height), objStringFormat)
             Else
@@ -147,6 +147,8 @@ Public Class Form1
         Catch ex As Exception
             Resultado = False
         Finally
+            lienzo2.Dispose()
+            mapaBit.Dispose()
             If (Not (Nothing Is Fuente)) Then
                 Fuente.Dispose()
                 Fuente = Nothing

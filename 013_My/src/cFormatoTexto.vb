@@ -44,7 +44,7 @@ Public Class cFormatoTexto
             m_config.SetKeyValue("Config", "ColorFondo", ColorTranslator.ToWin32(ColorFondo))
             m_config.Save()
         Catch ex As Exception
-
+            MsgBox("onGuardarConfig: " & ex.Message)
         End Try
     End Sub
 

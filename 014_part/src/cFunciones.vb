@@ -175,6 +175,7 @@ Public Class cFunciones
                 Linea = StreamReader.ReadLine()
             End While
             StreamReader.Close()
+            Informe_Leer = True
             'Si es necesario rellena la tabla con registros vacios
             For Fila = NumFichero + 1 To 366
                 m_Informe(Fila).Fecha = Nothing
@@ -194,6 +195,7 @@ Public Class cFunciones
                 m_Informe(Fila).Libre5 = ""
             Next Fila
         Catch excpError As Exception
+            If StreamReader IsNot Nothing Then StreamReader.Close()
             MsgBox("cFunciones::Informe_Leer " & vbCrLf & excpError.Message, MsgBoxStyle.Critical)
         End Try
     End Function
@@ -277,7 +279,9 @@ Public Class cFunciones
                 Linea = StreamReader.ReadLine()
             End While
             StreamReader.Close()
+            Meta_Leer = True
         Catch excpError As Exception
+            If StreamReader IsNot Nothing Then StreamReader.Close()
             MsgBox("cFunciones::Informe_Leer " & vbCrLf & excpError.Message, MsgBoxStyle.Critical)
         End Try
     End Function
@@ -343,6 +347,7 @@ Public Class cFunciones
             StreamReader = New System.IO.StreamReader(System.IO.Path.Combine(tjUtilPack.Ruta.Informes, Usuario_AñoServicio & ".not"))
             Nota = StreamReader.ReadToEnd()
             StreamReader.Close()
+            Nota_Leer = True
         Catch excpError As Exception
             MsgBox("cFunciones::Informe_Leer " & vbCrLf & excpError.Message, MsgBoxStyle.Critical)
         End Try

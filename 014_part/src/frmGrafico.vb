@@ -41,7 +41,9 @@ Public Class frmGrafico
         j.DrawString("2ª Opción", f, ce, 180, 95)
         j.DrawString("3ª Opción", f, ce, 120, 60)
         j.DrawString("4ª Opción", f, ce, 45, 90)
-        j.Dispose()
+        c.Dispose()
+        ce.Dispose()
+        f.Dispose()
 
     End Sub
 
