@@ -75,7 +75,6 @@ Public Class frmMain
         Dim x1 As Integer = m_objConfig.RecuadroPosX - 10
         Dim x2 As Integer = m_objConfig.RecuadroPosX + m_objConfig.RecuadroAncho + 20
         Dim y1 As Integer = m_objConfig.RecuadroPosX - 10
-        y1 = m_objConfig.RecuadroPosX - 10
         e.Graphics.PageUnit = GraphicsUnit.Millimeter
 
         x1 = m_objConfig.RecuadroPosX - 10
@@ -169,7 +168,7 @@ Public Class frmMain
         tjUtilPack.Windows.frmAcercaDe.MostrarAcercaDe(Me, "tjTarjetas", True)
     End Sub
 
-    Private Sub btnPlantilla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCargar.Click
+    Private Sub btnCargar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCargar.Click
         Dim RutaFichero As String
         RutaFichero = BuscarFichero(tjUtilPack.Ruta.Raiz)
         If Not RutaFichero Is Nothing Then
