@@ -15,7 +15,7 @@ Public Class frmConfig
 
     Private m_objFormatoTexto As cFormatoTexto
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ActualizarDatosPantalla()
     End Sub
 

@@ -59,16 +59,14 @@ Public Class frmMenu
             Exit Sub
         End If
 
-        ' SO REPLACE CONTENTS
-        Dim bReplacing As Boolean = True
-
         Dim tb As TextBox = TryCast(sender, TextBox)
         If tb Is Nothing Then
             e.Handled = True
             Exit Sub
         End If
 
-        If bReplacing And tb.SelectionLength = tb.TextLength Then
+        ' SO REPLACE CONTENTS
+        If tb.SelectionLength = tb.TextLength Then
             tb.Text = String.Empty
         End If
 
@@ -83,7 +81,7 @@ Public Class frmMenu
     End Sub
 
     Dim m_objFormatoTexto As melbeVanSalon.cFormatoTexto
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Visible = True
         System.Windows.Forms.Application.DoEvents()
 
@@ -145,7 +143,7 @@ Public Class frmMenu
                 Me.m_TamañoTexto = strTexto.Length
 
 
-                Dim strFuente As FontStyle = FontStyle.Bold
+                Dim EstiloFuente As FontStyle = FontStyle.Bold
 
                 Dim TextSize As SizeF
                 Dim charFirst, linesFilled As Integer
@@ -155,7 +153,7 @@ Public Class frmMenu
                 Dim iSize As Integer = 700
                 If Me.m_Fuente IsNot Nothing Then Me.m_Fuente.Dispose()
                 Do
-                    Me.m_Fuente = New Font("Arial", iSize, strFuente, GraphicsUnit.Pixel)
+                    Me.m_Fuente = New Font("Arial", iSize, EstiloFuente, GraphicsUnit.Pixel)
                     TextSize = Me.m_Lienzo.MeasureString(strTexto, _
                                         Me.m_Fuente, _
                                         New SizeF(System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width, _

@@ -117,7 +117,7 @@ Public Class frmVisorDiscursante
     End Sub
 
 
-    Private Sub Form2_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmVisorDiscursante_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         m_Lienzo = Label1.CreateGraphics
         m_TipoString = New StringFormat
         m_TipoString.Alignment = StringAlignment.Center
@@ -125,7 +125,7 @@ Public Class frmVisorDiscursante
         m_TipoString.Trimming = StringTrimming.Word
     End Sub
 
-    Private Sub Form2_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmVisorDiscursante_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
         If m_frmParent IsNot Nothing Then
             m_frmParent.chkMaximizar2Ventana.Checked = Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
