@@ -490,12 +490,12 @@ Public Class frmMain
             Dim tfile As TagLib.File = TagLib.File.Create(parArchivo)
             If tfile.Tag.Lyrics IsNot Nothing AndAlso tfile.Tag.Lyrics.Length > 0 Then
                 Dim TextoCanticos As String = tfile.Tag.Lyrics
-                Dim texto As Boolean = TextoCanticos.Contains(vbLf)
-                Dim textor As Boolean = TextoCanticos.Contains(vbCr)
-                If texto AndAlso textor = False Then
+                Dim TieneLf As Boolean = TextoCanticos.Contains(vbLf)
+                Dim TieneCr As Boolean = TextoCanticos.Contains(vbCr)
+                If TieneLf AndAlso TieneCr = False Then
                     TextoCanticos = TextoCanticos.Replace(vbLf, vbCrLf)
-                ElseIf texto = False Then
-                    If textor Then TextoCanticos = TextoCanticos.Replace(vbCr, vbCrLf)
+                ElseIf TieneLf = False Then
+                    If TieneCr Then TextoCanticos = TextoCanticos.Replace(vbCr, vbCrLf)
                 End If
                 txtLetrasCantico.Text = tfile.Tag.Title + vbCrLf + vbCrLf + TextoCanticos
                 SplitContainer1.Panel2Collapsed = False
