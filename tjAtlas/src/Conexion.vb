@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Public Class Conexion
     Public Function AbrirConexion(ByVal Fichero As String, ByRef dbConexion As OleDbConnection) As Boolean
-        Dim intError As Boolean = False
+        Dim blnError As Boolean = False
 
         Try
             If dbConexion Is Nothing Then
@@ -23,10 +23,10 @@ Public Class Conexion
 
                 dbConexion.Open()
             Catch ex As Exception
-                intError = True
+                blnError = True
             End Try
 
-            If intError = True Then
+            If blnError = True Then
                 Try
                     dbConexion.ConnectionString = _
                            "Provider=Microsoft.Jet.OLEDB.3.51;" & _

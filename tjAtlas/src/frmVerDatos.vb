@@ -214,39 +214,39 @@ Partial Public Class frmVerDatos
 
     Public Sub SeñalarUbicacion(ByVal posX As Integer, ByVal posY As Integer)
         Dim Graphic As Graphics = PictureBox1.CreateGraphics()
-        Dim width As Integer, height As Integer
-        Dim punto As Integer, reps As Integer
+        Dim diametro As Integer, y As Integer
+        Dim x As Integer, reps As Integer
 
-        punto = posX * m_FactorAncho
-        height = posY * m_FactorAncho
-        Me.tabPlano.AutoScrollPosition = New Point(0, height - m_AltoVentana / 2)
+        x = posX * m_FactorAncho
+        y = posY * m_FactorAncho
+        Me.tabPlano.AutoScrollPosition = New Point(0, y - m_AltoVentana / 2)
 
         Application.DoEvents()
 
         'dibujo las lineas
         Graphic.DrawLine(New Pen(Color.Black), _
-                   0, height, PictureBox1.Width, height)
+                   0, y, PictureBox1.Width, y)
         Graphic.DrawLine(New Pen(Color.Black), _
-                   punto, 0, punto, PictureBox1.Height)
+                   x, 0, x, PictureBox1.Height)
         Application.DoEvents()
 
         For reps = 0 To 2
-            For width = 10 To 30 Step 10
-                punto = posX * m_FactorAncho - width / 2
-                height = posY * m_FactorAncho - width / 2
+            For diametro = 10 To 30 Step 10
+                x = posX * m_FactorAncho - diametro / 2
+                y = posY * m_FactorAncho - diametro / 2
 
                 Graphic.DrawEllipse(New Pen(Color.Black), _
-                             punto, height, width, width)
+                             x, y, diametro, diametro)
                 Application.DoEvents()
                 System.Threading.Thread.Sleep(70)
             Next
 
-            For width = 10 To 30 Step 10
-                punto = posX * m_FactorAncho - width / 2
-                height = posY * m_FactorAncho - width / 2
+            For diametro = 10 To 30 Step 10
+                x = posX * m_FactorAncho - diametro / 2
+                y = posY * m_FactorAncho - diametro / 2
 
                 Graphic.DrawEllipse(New Pen(Color.Red), _
-                             punto, height, width, width)
+                             x, y, diametro, diametro)
                 Application.DoEvents()
                 System.Threading.Thread.Sleep(70)
             Next
@@ -286,19 +286,19 @@ Partial Public Class frmVerDatos
         SeñalarUbicacion(item.m_PosX, item.m_PosY)
     End Sub
 
-    Dim S As String
+    Dim TextoBuscado As String
 
     Private Sub cbLugares_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cbLugares.KeyPress
         If Char.IsLetterOrDigit(e.KeyChar) OrElse e.KeyChar = " "c Then
-            S &= e.KeyChar
-            If S.Length > 0 Then
-                Dim A As Integer = cbLugares.FindString(S)
-                If A > -1 Then
-                    cbLugares.SelectedIndex = A
+            TextoBuscado &= e.KeyChar
+            If TextoBuscado.Length > 0 Then
+                Dim Indice As Integer = cbLugares.FindString(TextoBuscado)
+                If Indice > -1 Then
+                    cbLugares.SelectedIndex = Indice
                 End If
             End If
         Else
-            S = ""
+            TextoBuscado = ""
         End If
         e.Handled = True
     End Sub
