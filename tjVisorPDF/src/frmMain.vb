@@ -40,9 +40,9 @@ Public Class frmMain
 
     Private Sub CargarIdiomasYPublicaciones()
 
-        Dim s As String
-        Dim line() As String
-        Dim cur As eTipoLinea = eTipoLinea.Idioma
+        Dim Linea As String
+        Dim Campos() As String
+        Dim TipoLinea As eTipoLinea = eTipoLinea.Idioma
 
         mIdiomas.Clear()
         mPublicaciones.Clear()
@@ -50,26 +50,26 @@ Public Class frmMain
         If System.IO.File.Exists(Path.Combine(Ruta.Temporales, "descargas.txt")) Then
             Using sr As New StreamReader(Path.Combine(Ruta.Temporales, "descargas.txt"), System.Text.Encoding.Default)
                 Do While sr.Peek() > -1
-                    s = sr.ReadLine()
-                    If s.Length >= 3 Then
-                        Select Case s
+                    Linea = sr.ReadLine()
+                    If Linea.Length >= 3 Then
+                        Select Case Linea
                             Case "[PDFREVISTAS]"
-                                cur = eTipoLinea.PDFRevista
-                                s = sr.ReadLine()
+                                TipoLinea = eTipoLinea.PDFRevista
+                                Linea = sr.ReadLine()
                             Case Else
-                                If s.StartsWith("[") Then
-                                    If cur = eTipoLinea.PDFRevista Then
+                                If Linea.StartsWith("[") Then
+                                    If TipoLinea = eTipoLinea.PDFRevista Then
                                         Exit Do
                                     Else
-                                        cur = eTipoLinea.Otras
+                                        TipoLinea = eTipoLinea.Otras
                                     End If
                                 End If
-                                If cur <> eTipoLinea.Otras Then
-                                    line = s.Split("@"c)
-                                    If cur = eTipoLinea.Idioma Then
-                                        mIdiomas.Add(line(0).ToLower(), line(1))
+                                If TipoLinea <> eTipoLinea.Otras Then
+                                    Campos = Linea.Split("@"c)
+                                    If TipoLinea = eTipoLinea.Idioma Then
+                                        mIdiomas.Add(Campos(0).ToLower(), Campos(1))
                                     Else
-                                        mPublicaciones.Add(line(0).ToLower(), line(1))
+                                        mPublicaciones.Add(Campos(0).ToLower(), Campos(1))
                                     End If
                                 End If
                         End Select
@@ -94,7 +94,7 @@ Public Class frmMain
     End Sub
 
     Private Sub CargarNodosIdioma(ByVal nodo As TreeNode)
-        Dim llIdioma As String
+        Dim Idioma As String
         Dim ptrSeparador As Integer
         Dim ndTmp As TreeNode
 
@@ -104,11 +104,11 @@ Public Class frmMain
         For Each dir As String In dirs
             ptrSeparador = dir.LastIndexOf(Path.DirectorySeparatorChar)
             If (ptrSeparador) > -1 Then
-                llIdioma = dir.Substring(ptrSeparador + 1).ToLower()
-                If mIdiomas.ContainsKey(llIdioma) Then
+                Idioma = dir.Substring(ptrSeparador + 1).ToLower()
+                If mIdiomas.ContainsKey(Idioma) Then
                     ndTmp = New TreeNode
                     ndTmp.Tag = dir
-                    ndTmp.Text = mIdiomas.Item(llIdioma)
+                    ndTmp.Text = mIdiomas.Item(Idioma)
                     CargarNodosAños(ndTmp)
                     nodo.Nodes.Add(ndTmp)
                 End If
@@ -119,7 +119,7 @@ Public Class frmMain
 
 
     Private Sub CargarNodosAños(ByVal nodo As TreeNode)
-        Dim llAño As String
+        Dim Año As String
         Dim ptrSeparador As Integer
         Dim ndTmp As TreeNode
         Dim dirs() As String = Directory.GetDirectories(CType(nodo.Tag, String))
@@ -128,10 +128,10 @@ Public Class frmMain
         For Each dir As String In dirs
             ptrSeparador = dir.LastIndexOf(Path.DirectorySeparatorChar)
             If (ptrSeparador) > -1 Then
-                llAño = dir.Substring(ptrSeparador + 1)
+                Año = dir.Substring(ptrSeparador + 1)
                 ndTmp = New TreeNode()
                 ndTmp.Tag = dir
-                ndTmp.Text = llAño
+                ndTmp.Text = Año
                 CargarNodosPublicaciones(ndTmp)
                 nodo.Nodes.Add(ndTmp)
             End If
@@ -139,47 +139,47 @@ Public Class frmMain
     End Sub
 
     Private Sub CargarNodosPublicaciones(ByVal nodo As TreeNode)
-        Dim llSubTipo As String = String.Empty
-        Dim llIdioma As String = String.Empty
+        Dim Fecha As String = String.Empty
+        Dim Idioma As String = String.Empty
         Dim ndTmp As TreeNode
-        Dim dirs() As String = Directory.GetFiles(CType(nodo.Tag, String), "*.pdf")
-        Dim tmp As String
+        Dim ficheros() As String = Directory.GetFiles(CType(nodo.Tag, String), "*.pdf")
+        Dim sFichero As String
         Dim offset As Integer
-        Array.Sort(dirs)
-        For Each dir As String In dirs
+        Array.Sort(ficheros)
+        For Each fichero As String In ficheros
             ndTmp = New TreeNode
-            ndTmp.Tag = dir
-            tmp = Path.GetFileName(dir)
-            llSubTipo = String.Empty
-            If tmp.ToLower().StartsWith("w_f-st") Then
-                offset = tmp.Length - 12
-                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
-                tmp = "w_f-st"
-            ElseIf tmp.ToLower().StartsWith("w_f-lp-1") Then
-                offset = tmp.Length - 12
-                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
-                tmp = "w_f-lp-1"
-            ElseIf tmp.ToLower().StartsWith("w_f-lp-2") Then
-                offset = tmp.Length - 12
-                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
-                tmp = "w_f-lp-2"
-            ElseIf tmp.ToLower().StartsWith("wp") Then
-                offset = tmp.Length - 12
-                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
-                tmp = "wp"
-            ElseIf tmp.ToLower().StartsWith("g") Then
-                offset = tmp.Length - 10
-                If offset >= 0 Then llSubTipo = " " + tmp.Substring(offset, 4) + "-" + tmp.Substring(offset + 4, 2)
-                tmp = "g"
+            ndTmp.Tag = fichero
+            sFichero = Path.GetFileName(fichero)
+            Fecha = String.Empty
+            If sFichero.ToLower().StartsWith("w_f-st") Then
+                offset = sFichero.Length - 12
+                If offset >= 0 Then Fecha = " " + sFichero.Substring(offset, 4) + "-" + sFichero.Substring(offset + 4, 2)
+                sFichero = "w_f-st"
+            ElseIf sFichero.ToLower().StartsWith("w_f-lp-1") Then
+                offset = sFichero.Length - 12
+                If offset >= 0 Then Fecha = " " + sFichero.Substring(offset, 4) + "-" + sFichero.Substring(offset + 4, 2)
+                sFichero = "w_f-lp-1"
+            ElseIf sFichero.ToLower().StartsWith("w_f-lp-2") Then
+                offset = sFichero.Length - 12
+                If offset >= 0 Then Fecha = " " + sFichero.Substring(offset, 4) + "-" + sFichero.Substring(offset + 4, 2)
+                sFichero = "w_f-lp-2"
+            ElseIf sFichero.ToLower().StartsWith("wp") Then
+                offset = sFichero.Length - 12
+                If offset >= 0 Then Fecha = " " + sFichero.Substring(offset, 4) + "-" + sFichero.Substring(offset + 4, 2)
+                sFichero = "wp"
+            ElseIf sFichero.ToLower().StartsWith("g") Then
+                offset = sFichero.Length - 10
+                If offset >= 0 Then Fecha = " " + sFichero.Substring(offset, 4) + "-" + sFichero.Substring(offset + 4, 2)
+                sFichero = "g"
             End If
-            If (mPublicaciones.ContainsKey(tmp)) Then
+            If (mPublicaciones.ContainsKey(sFichero)) Then
                 ndTmp = New TreeNode
-                ndTmp.Tag = dir
-                If (llIdioma.Length = 0) Then
-                    ndTmp.Text = mPublicaciones.Item(tmp) + llSubTipo
+                ndTmp.Tag = fichero
+                If (Idioma.Length = 0) Then
+                    ndTmp.Text = mPublicaciones.Item(sFichero) + Fecha
                 Else
-                    If mIdiomas.ContainsKey(llIdioma) Then
-                        ndTmp.Text = mPublicaciones.Item(tmp) + "-" + mIdiomas.Item(llIdioma)
+                    If mIdiomas.ContainsKey(Idioma) Then
+                        ndTmp.Text = mPublicaciones.Item(sFichero) + "-" + mIdiomas.Item(Idioma)
                     End If
                 End If
                 nodo.Nodes.Add(ndTmp)
@@ -196,8 +196,6 @@ Public Class frmMain
     End Sub
 
     Private Sub btnAbrirPDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbrirPDF.Click
-        Dim fn As String = ""
-
         Try
             If twvPublicaciones.SelectedNode Is Nothing OrElse twvPublicaciones.SelectedNode.Nodes.Count > 0 Then
                 MsgBox("No esta seleccionada ninguna publicacion", MsgBoxStyle.Critical, "Abrir Carpeta")
@@ -212,8 +210,6 @@ Public Class frmMain
     End Sub
 
     Private Sub btnBorrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBorrar.Click
-        Dim fn As String = ""
-
         If twvPublicaciones.SelectedNode Is Nothing OrElse twvPublicaciones.SelectedNode.Nodes.Count > 0 Then
             MsgBox("No esta seleccionada ninguna publicacion", MsgBoxStyle.Critical, "Borrar Publicacion")
         Else
