@@ -71,26 +71,26 @@ Public Class frmMenu
 
     Private Function Desantendido() As Boolean
 
-        Dim msg As String = String.Empty
+        Dim Idioma As String = String.Empty
         Dim lstGrupos As New List(Of String)
         Dim hayAActualizar As Boolean = False
 
         Try
             ' tjUpdate.exe /IEspañol /GRevistas /GTjbiblos /GMp3_musica
-            Dim arr() As String = Environment.GetCommandLineArgs
-            For Each valor As String In arr
+            Dim Argumentos() As String = Environment.GetCommandLineArgs
+            For Each valor As String In Argumentos
                 If valor.ToLower.StartsWith("/i") AndAlso valor.Length > 3 Then
-                    msg = valor.Substring(2).Replace("_", " ")
+                    Idioma = valor.Substring(2).Replace("_", " ")
                 ElseIf valor.ToLower.StartsWith("/g") AndAlso valor.Length > 3 Then
                     lstGrupos.Add(valor.Substring(2).ToLower)
                 End If
             Next
 
 
-            If msg.Length = 0 Then Return False
+            If Idioma.Length = 0 Then Return False
             If lstGrupos.Count = 0 Then Return False
 
-            Dim indice As Integer = cbIdioma.FindStringExact(msg)
+            Dim indice As Integer = cbIdioma.FindStringExact(Idioma)
             If indice = -1 Then Return False
             Me.WindowState = FormWindowState.Minimized
             Me.Visible = True
@@ -310,7 +310,7 @@ Public Class frmMenu
 
 
         Dim entradaZip As ZipEntry
-        Dim linea As Integer
+        Dim leidos As Integer
         Dim ficheroSalida As FileStream
         Dim entradaBuffer As Stream
         Dim ficheroZip As ZipFile
@@ -342,11 +342,11 @@ Public Class frmMenu
                 entradaBuffer = ficheroZip.GetInputStream(entradaZip)
                 ' Unzip the file in buffered chunks
                 Do
-                    linea = entradaBuffer.Read(buffer, 0, buffer.Length)
-                    If linea > 0 Then
-                        ficheroSalida.Write(buffer, 0, linea)
+                    leidos = entradaBuffer.Read(buffer, 0, buffer.Length)
+                    If leidos > 0 Then
+                        ficheroSalida.Write(buffer, 0, leidos)
                     End If
-                Loop While linea <> 0
+                Loop While leidos <> 0
                 ficheroSalida.Flush()
                 ficheroSalida.Close()
                 entradaBuffer.Close()
@@ -599,20 +599,20 @@ Public Class frmMenu
 
     Private Sub LlenarComboIdiomas()
 
-        Dim retValue As String = String.Empty
-        Dim idiomai As String
-        Dim linea() As String
+        Dim Pagina As String = String.Empty
+        Dim Linea As String
+        Dim Campos() As String
 
         Dim item As ListItem
 
         cbIdioma.Items.Clear()
 
 
-        retValue = Comunicaciones.LeerPagina(Ruta.WebDescargaUpdate & "/" & "descargas.txt")
+        Pagina = Comunicaciones.LeerPagina(Ruta.WebDescargaUpdate & "/" & "descargas.txt")
 
-        If retValue.Length > 0 Then
+        If Pagina.Length > 0 Then
             Using descargas As New StreamWriter(IO.Path.Combine(Ruta.Temporales, "descargas.txt"), False, Encoding.Default)
-                descargas.Write(retValue)
+                descargas.Write(Pagina)
                 descargas.Flush()
                 descargas.Close()
             End Using
@@ -622,13 +622,13 @@ Public Class frmMenu
         If IO.File.Exists(IO.Path.Combine(Ruta.Temporales, "descargas.txt")) Then
             Using descargas As New StreamReader(IO.Path.Combine(Ruta.Temporales, "descargas.txt"), Encoding.Default)
                 Do While descargas.Peek > -1
-                    idiomai = descargas.ReadLine
-                    If idiomai.Length < 3 Then Continue Do
-                    If idiomai.StartsWith("[") Then
+                    Linea = descargas.ReadLine
+                    If Linea.Length < 3 Then Continue Do
+                    If Linea.StartsWith("[") Then
                         Exit Do
                     Else
-                        linea = idiomai.Split("@")
-                        item = New ListItem(linea(1).Trim, linea(0).Trim)
+                        Campos = Linea.Split("@")
+                        item = New ListItem(Campos(1).Trim, Campos(0).Trim)
                         cbIdioma.Items.Add(item)
                     End If
                 Loop
@@ -673,7 +673,7 @@ Public Class frmMenu
         Dim ultmod As Date
         Dim carpetaLocal As String
         Dim carpetaRemota As String
-        Dim ap() As String
+        Dim Campos() As String
         Dim clave As String
         Dim anioMes As String
         Dim esHija As Boolean = False
@@ -711,14 +711,14 @@ Public Class frmMenu
 
         If IO.File.Exists(IO.Path.Combine(Ruta.Temporales, "descargas.txt")) Then
             Using StrDescargas As StreamReader = New StreamReader(IO.Path.Combine(Ruta.Temporales, "descargas.txt"), Encoding.Default)
-                Dim descargai As String
+                Dim Linea As String
                 Do While StrDescargas.Peek > -1
                     Application.DoEvents()
                     If mCancelar Then Exit Do
-                    descargai = StrDescargas.ReadLine
-                    If descargai.Length < 3 Then Continue Do
-                    If lista Is Nothing AndAlso descargai.StartsWith("[") = False Then Continue Do
-                    Select Case descargai
+                    Linea = StrDescargas.ReadLine
+                    If Linea.Length < 3 Then Continue Do
+                    If lista Is Nothing AndAlso Linea.StartsWith("[") = False Then Continue Do
+                    Select Case Linea
                         Case "[REVISTAS]"
                             lista = mRevistas
                             carpetaRemota = StrDescargas.ReadLine
@@ -767,23 +767,23 @@ Public Class frmMenu
                             prgParcial.Value += 1
                             Application.DoEvents()
                         Case Else
-                            ap = descargai.Split("@")
+                            Campos = Linea.Split("@")
                             If lista Is mMusica Then
-                                ' @ap(2) --> Ruta remota
-                                If ap(0).ToLower.StartsWith("iam-") = False Then
-                                    carpetaLocal = IO.Path.Combine(Ruta.MP3Musica, ap(0) & "_" & clave)
+                                ' @Campos(2) --> Ruta remota
+                                If Campos(0).ToLower.StartsWith("iam-") = False Then
+                                    carpetaLocal = IO.Path.Combine(Ruta.MP3Musica, Campos(0) & "_" & clave)
                                     If Not EstaDentro(Ruta.MP3Musica, carpetaLocal) Then Continue Do
                                     If IO.Directory.Exists(carpetaLocal) = False Then
-                                        If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave), True, ultmod, tamañof) Then
-                                            lista.Add(New cItemLista(ap(0) & "_" & clave, ap(1), String.Format(ap(2), clave), carpetaRemota, clave, tamañof, carpetaLocal, ""))
+                                        If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave), True, ultmod, tamañof) Then
+                                            lista.Add(New cItemLista(Campos(0) & "_" & clave, Campos(1), String.Format(Campos(2), clave), carpetaRemota, clave, tamañof, carpetaLocal, ""))
                                         End If
                                     End If
                                 Else
-                                    carpetaLocal = IO.Path.Combine(Ruta.MP3Musica, ap(0))
+                                    carpetaLocal = IO.Path.Combine(Ruta.MP3Musica, Campos(0))
                                     If Not EstaDentro(Ruta.MP3Musica, carpetaLocal) Then Continue Do
                                     If IO.Directory.Exists(carpetaLocal) = False Then
-                                        If ExisteEnInternet(carpetaRemota & String.Format(ap(2), "E"), True, ultmod, tamañof) Then
-                                            lista.Add(New cItemLista(ap(0), ap(1), String.Format(ap(2), "E"), carpetaRemota, "E", tamañof, carpetaLocal, ""))
+                                        If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), "E"), True, ultmod, tamañof) Then
+                                            lista.Add(New cItemLista(Campos(0), Campos(1), String.Format(Campos(2), "E"), carpetaRemota, "E", tamañof, carpetaLocal, ""))
                                         End If
                                     End If
                                 End If
@@ -792,22 +792,22 @@ Public Class frmMenu
                                     anioMes = ahora.AddMonths(i).ToString("yyyyMM")
                                     carpetaLocal = IO.Path.Combine(Ruta.MP3Revistas, clave)
                                     carpetaLocal = IO.Path.Combine(carpetaLocal, ahora.AddMonths(i).ToString("yyyy"))
-                                    carpetaLocal = IO.Path.Combine(carpetaLocal, ap(0) & anioMes)
+                                    carpetaLocal = IO.Path.Combine(carpetaLocal, Campos(0) & anioMes)
                                     If Not EstaDentro(Ruta.MP3Revistas, carpetaLocal) Then Continue For
                                     If IO.Directory.Exists(carpetaLocal) Then Continue For
-                                    If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
-                                    lista.Add(New cItemLista(ap(0) & anioMes, ap(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(ap(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
+                                    If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
+                                    lista.Add(New cItemLista(Campos(0) & anioMes, Campos(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(Campos(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
                                 Next
 
                                 For i As Integer = 1 To 9 Step 1
                                     anioMes = ahora.AddMonths(i).ToString("yyyyMM")
                                     carpetaLocal = IO.Path.Combine(Ruta.MP3Revistas, clave)
                                     carpetaLocal = IO.Path.Combine(carpetaLocal, ahora.AddMonths(i).ToString("yyyy"))
-                                    carpetaLocal = IO.Path.Combine(carpetaLocal, ap(0) & anioMes)
+                                    carpetaLocal = IO.Path.Combine(carpetaLocal, Campos(0) & anioMes)
                                     If Not EstaDentro(Ruta.MP3Revistas, carpetaLocal) Then Continue For
                                     If IO.Directory.Exists(carpetaLocal) Then Continue For
-                                    If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
-                                    lista.Add(New cItemLista(ap(0) & anioMes, ap(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(ap(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
+                                    If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
+                                    lista.Add(New cItemLista(Campos(0) & anioMes, Campos(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(Campos(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
                                 Next
                             ElseIf lista Is mPDFRevistas Then
                                 For i As Integer = 0 To -12 Step -1
@@ -815,77 +815,77 @@ Public Class frmMenu
                                     carpetaLocal = IO.Path.Combine(Ruta.PDFRevistas, clave)
                                     carpetaLocal = IO.Path.Combine(carpetaLocal, ahora.AddMonths(i).ToString("yyyy"))
                                     If Not EstaDentro(Ruta.PDFRevistas, carpetaLocal) Then Continue For
-                                    If IO.File.Exists(IO.Path.Combine(carpetaLocal, String.Format(ap(2), clave, anioMes))) Then Continue For
-                                    If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
-                                    lista.Add(New cItemLista(ap(0) & anioMes, ap(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(ap(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
+                                    If IO.File.Exists(IO.Path.Combine(carpetaLocal, String.Format(Campos(2), clave, anioMes))) Then Continue For
+                                    If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
+                                    lista.Add(New cItemLista(Campos(0) & anioMes, Campos(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(Campos(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
                                 Next
                                 For i As Integer = 1 To 9 Step 1
                                     anioMes = ahora.AddMonths(i).ToString("yyyyMM")
                                     carpetaLocal = IO.Path.Combine(Ruta.PDFRevistas, clave)
                                     carpetaLocal = IO.Path.Combine(carpetaLocal, ahora.AddMonths(i).ToString("yyyy"))
                                     If Not EstaDentro(Ruta.PDFRevistas, carpetaLocal) Then Continue For
-                                    If IO.File.Exists(IO.Path.Combine(carpetaLocal, String.Format(ap(2), clave, anioMes))) Then Continue For
-                                    If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
-                                    lista.Add(New cItemLista(ap(0) & anioMes, ap(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(ap(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
+                                    If IO.File.Exists(IO.Path.Combine(carpetaLocal, String.Format(Campos(2), clave, anioMes))) Then Continue For
+                                    If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave, anioMes), True, ultmod, tamañof) = False Then Exit For
+                                    lista.Add(New cItemLista(Campos(0) & anioMes, Campos(1) & " " & ahora.AddMonths(i).ToString("yyyy-MM (MMMM)"), String.Format(Campos(2), clave, anioMes), carpetaRemota, clave, tamañof, carpetaLocal, ""))
                                 Next
                             ElseIf lista Is mBiblia Then
                                 prgParcial.Value += 1
                                 carpetaLocal = IO.Path.Combine(Ruta.MP3Biblia, clave)
-                                carpetaLocal = IO.Path.Combine(carpetaLocal, ap(0))
+                                carpetaLocal = IO.Path.Combine(carpetaLocal, Campos(0))
                                 If Not EstaDentro(Ruta.MP3Biblia, carpetaLocal) Then Continue Do
-                                If ap(0).StartsWith("01") Then
-                                    If IO.Directory.Exists(carpetaLocal) OrElse ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave), True, ultmod, tamañof) Then
+                                If Campos(0).StartsWith("01") Then
+                                    If IO.Directory.Exists(carpetaLocal) OrElse ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave), True, ultmod, tamañof) Then
                                         esHija = True
                                     End If
-                                ElseIf ap(0).StartsWith("40") Then
-                                    If IO.Directory.Exists(carpetaLocal) OrElse ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave), True, ultmod, tamañof) Then
+                                ElseIf Campos(0).StartsWith("40") Then
+                                    If IO.Directory.Exists(carpetaLocal) OrElse ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave), True, ultmod, tamañof) Then
                                         esPadre = True
                                     End If
                                 End If
-                                If ap(0).Substring(0, 2) < "40" AndAlso esHija = False Then Continue Do
-                                If ap(0).Substring(0, 2) > "39" AndAlso esPadre = False Then Continue Do
+                                If Campos(0).Substring(0, 2) < "40" AndAlso esHija = False Then Continue Do
+                                If Campos(0).Substring(0, 2) > "39" AndAlso esPadre = False Then Continue Do
                                 If IO.Directory.Exists(carpetaLocal) = False Then
-                                    If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave), True, ultmod, tamañof) Then
-                                        lista.Add(New cItemLista(ap(0), ap(1), String.Format(ap(2), clave), carpetaRemota, clave, tamañof, carpetaLocal, ""))
+                                    If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave), True, ultmod, tamañof) Then
+                                        lista.Add(New cItemLista(Campos(0), Campos(1), String.Format(Campos(2), clave), carpetaRemota, clave, tamañof, carpetaLocal, ""))
                                     End If
                                 End If
                             ElseIf lista Is mLibros Then
                                 carpetaLocal = IO.Path.Combine(Ruta.MP3Libros, clave)
-                                carpetaLocal = IO.Path.Combine(carpetaLocal, ap(0))
+                                carpetaLocal = IO.Path.Combine(carpetaLocal, Campos(0))
                                 If Not EstaDentro(Ruta.MP3Libros, carpetaLocal) Then Continue Do
                                 If IO.Directory.Exists(carpetaLocal) = False Then
-                                    If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave), True, ultmod, tamañof) Then
-                                        lista.Add(New cItemLista(ap(0), ap(1), String.Format(ap(2), clave), carpetaRemota, clave, tamañof, carpetaLocal, ""))
+                                    If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave), True, ultmod, tamañof) Then
+                                        lista.Add(New cItemLista(Campos(0), Campos(1), String.Format(Campos(2), clave), carpetaRemota, clave, tamañof, carpetaLocal, ""))
                                     End If
                                 End If
                             ElseIf lista Is mDramas Then
                                 carpetaLocal = IO.Path.Combine(Ruta.MP3Dramas, clave)
                                 If Not EstaDentro(Ruta.MP3Dramas, carpetaLocal) Then Continue Do
-                                carpetaLocal = IO.Path.Combine(carpetaLocal, String.Format(ap(2), clave))
+                                carpetaLocal = IO.Path.Combine(carpetaLocal, String.Format(Campos(2), clave))
                                 If IO.File.Exists(carpetaLocal) = False Then
-                                    If ExisteEnInternet(carpetaRemota & String.Format(ap(2), clave), True, ultmod, tamañof) = True Then
-                                        lista.Add(New cItemLista(ap(0), ap(1), String.Format(ap(2), clave), carpetaRemota, clave, tamañof, IO.Path.Combine(Ruta.MP3Dramas, clave), ""))
+                                    If ExisteEnInternet(carpetaRemota & String.Format(Campos(2), clave), True, ultmod, tamañof) = True Then
+                                        lista.Add(New cItemLista(Campos(0), Campos(1), String.Format(Campos(2), clave), carpetaRemota, clave, tamañof, IO.Path.Combine(Ruta.MP3Dramas, clave), ""))
                                     End If
                                 End If
                             ElseIf lista Is mtjBiblos Then
-                                carpetaLocal = IO.Path.Combine(Ruta.Biblias, ap(0))
+                                carpetaLocal = IO.Path.Combine(Ruta.Biblias, Campos(0))
                                 If IO.File.Exists(carpetaLocal) = False Then
-                                    If ExisteEnInternet(carpetaRemota & ap(2), True, ultmod, tamañof) Then
-                                        lista.Add(New cItemLista(ap(0), ap(1), ap(2), carpetaRemota, clave, tamañof, Ruta.Biblias, ""))
+                                    If ExisteEnInternet(carpetaRemota & Campos(2), True, ultmod, tamañof) Then
+                                        lista.Add(New cItemLista(Campos(0), Campos(1), Campos(2), carpetaRemota, clave, tamañof, Ruta.Biblias, ""))
                                     End If
                                 End If
                             ElseIf lista Is mVarios Then
-                                carpetaLocal = IO.Path.Combine(Ruta.Raiz, ap(0))
+                                carpetaLocal = IO.Path.Combine(Ruta.Raiz, Campos(0))
                                 If Not EstaDentro(Ruta.Raiz, carpetaLocal) Then Continue Do
                                 If IO.File.Exists(carpetaLocal) Then
-                                    If ap(4).Trim.Length = 0 Then
+                                    If Campos(4).Trim.Length = 0 Then
                                         Continue Do
                                     Else
-                                        If CalcularMD5(carpetaLocal) = ap(4).ToUpper Then Continue Do
+                                        If CalcularMD5(carpetaLocal) = Campos(4).ToUpper Then Continue Do
                                     End If
                                 End If
-                                If ExisteEnInternet(ap(3) & ap(2), True, ultmod, tamañof) Then
-                                    lista.Add(New cItemLista(IO.Path.GetFileName(ap(0)), ap(1), ap(2), ap(3), clave, tamañof, IO.Path.GetDirectoryName(carpetaLocal), ap(4).Trim.ToUpper))
+                                If ExisteEnInternet(Campos(3) & Campos(2), True, ultmod, tamañof) Then
+                                    lista.Add(New cItemLista(IO.Path.GetFileName(Campos(0)), Campos(1), Campos(2), Campos(3), clave, tamañof, IO.Path.GetDirectoryName(carpetaLocal), Campos(4).Trim.ToUpper))
                                 End If
 
                             End If
@@ -958,8 +958,8 @@ Public Class frmMenu
         ' Comprobamos si hay hijos asi sabemos si es un nodo padre o hijo
         If nodoPadre.Parent Is Nothing Then
             nodoPadre.Expand()
-            For Each nodoHijoi As TreeNode In nodoPadre.Nodes
-                nodoHijoi.Checked = nodoPadre.Checked
+            For Each nodoHijo As TreeNode In nodoPadre.Nodes
+                nodoHijo.Checked = nodoPadre.Checked
             Next
         Else
             nodoPadre = e.Node.Parent
@@ -997,7 +997,7 @@ Public Class frmMenu
 
     Public Function CalcularMD5(ByVal Fichero As String) As String
 
-        Dim golpe As StringBuilder = New StringBuilder(50)
+        Dim Resultado As StringBuilder = New StringBuilder(50)
         Dim entrada As System.IO.FileStream
         Dim md5Crypto As MD5CryptoServiceProvider
         Dim md5Hash As Byte()
@@ -1011,13 +1011,13 @@ Public Class frmMenu
             entrada.Close()
             md5Hash = md5Crypto.Hash
             For Each hash In md5Hash
-                golpe.Append(String.Format("{0:X2}", hash))
+                Resultado.Append(String.Format("{0:X2}", hash))
             Next hash
         Catch ex As Exception
-            golpe.Length = 0
+            Resultado.Length = 0
         End Try
 
-        Return golpe.ToString
+        Return Resultado.ToString
 
     End Function
 
