@@ -12,10 +12,10 @@ Public Class frmMain
         cTraducir.g_obj = New cTraducir
         cTraducir.g_obj.FicheroLng = System.IO.Path.Combine(Ruta.Raiz, "Espanol.lng")
         InitializeComponent()
-        Incicializar()
+        Inicializar()
     End Sub
 
-    Private Sub Incicializar()
+    Private Sub Inicializar()
 
         'Ajustamos la ruta.
         mMotorBiblia = New BibleEngine(Ruta.Biblias)
@@ -246,8 +246,6 @@ Public Class frmMain
     End Sub
 
     Private Sub cbPersonales_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPersonales.SelectedIndexChanged
-        Dim ControlMail As Boolean = False
-
         Try
             txtDatos.RichTextBox1.Clear()
 
@@ -498,7 +496,7 @@ Public Class frmMain
         Dim Expresion As String = ""
 
         'Variables
-        Dim PrimeraBibla As Boolean = True
+        Dim PrimeraBiblia As Boolean = True
         'Miramos si la hemos encontado como filtro
         Dim Resultados As New cResultados
 
@@ -542,7 +540,7 @@ Public Class frmMain
 
                     If Resultados.ListaTextos.Count > 0 Then
 
-                        If MostrarNombreTraduccion = 0 OrElse (PrimeraBibla = False AndAlso MostrarNombreTraduccion = 2) Then
+                        If MostrarNombreTraduccion = 0 OrElse (PrimeraBiblia = False AndAlso MostrarNombreTraduccion = 2) Then
                             mFormateo.Formatear(Resultados.ListaTextos(0).CitaToString(True, False), cFormatoTexto.eTipoLinea.Titulo_lectura, txtDatos.RichTextBox1)
                         Else
                             mFormateo.Formatear(Resultados.ListaTextos(0).CitaToString(False, False), cFormatoTexto.eTipoLinea.Titulo_lectura, txtDatos.RichTextBox1)
@@ -553,7 +551,7 @@ Public Class frmMain
                         txtDatos.RichTextBox1.AppendText(vbCrLf)
 
                     End If
-                    PrimeraBibla = False
+                    PrimeraBiblia = False
                 End If
             Next
         End If
@@ -569,7 +567,7 @@ Public Class frmMain
         Dim Libro As Integer = 0
         Dim Expresion As String = ""
 
-        Dim PrimeraBibla As Boolean = True
+        Dim PrimeraBiblia As Boolean = True
 
         'Miramos si la hemos encontado como filtro
         Dim Resultados As New cResultados
@@ -611,7 +609,7 @@ Public Class frmMain
 
                                 If Resultados.ListaTextos.Count > 0 Then
 
-                                    If cbMostrarNombreTraduccion.SelectedIndex = 0 OrElse (PrimeraBibla = False AndAlso cbMostrarNombreTraduccion.SelectedIndex = 2) Then
+                                    If cbMostrarNombreTraduccion.SelectedIndex = 0 OrElse (PrimeraBiblia = False AndAlso cbMostrarNombreTraduccion.SelectedIndex = 2) Then
                                         mFormateo.Formatear(Resultados.ListaTextos(0).CitaToString(True, False), cFormatoTexto.eTipoLinea.Titulo_lectura, txtDatos.RichTextBox1)
                                     Else
                                         mFormateo.Formatear(Resultados.ListaTextos(0).CitaToString(False, False), cFormatoTexto.eTipoLinea.Titulo_lectura, txtDatos.RichTextBox1)
@@ -626,7 +624,7 @@ Public Class frmMain
                             End If
                         End If
                     Next
-                    PrimeraBibla = False
+                    PrimeraBiblia = False
                 End If
             Next
         Else
@@ -650,7 +648,7 @@ Public Class frmMain
                             End If
                         End If
 
-                        PrimeraBibla = True
+                        PrimeraBiblia = True
                         For i As Integer = 0 To lvwTraducciones.Items.Count - 1
                             If lvwTraducciones.Items(i).Checked Then
                                 Resultados.ListaTextos.Clear()
@@ -658,7 +656,7 @@ Public Class frmMain
                                 Respuesta = mMotorBiblia.ConsultarTexto(Localizacion, RespuestaLibro, VersiculoInicial, Expresion, Resultados)
                                 If Resultados.ListaTextos.Count > 0 Then
 
-                                    If cbMostrarNombreTraduccion.SelectedIndex = 0 OrElse (PrimeraBibla = False AndAlso cbMostrarNombreTraduccion.SelectedIndex = 2) Then
+                                    If cbMostrarNombreTraduccion.SelectedIndex = 0 OrElse (PrimeraBiblia = False AndAlso cbMostrarNombreTraduccion.SelectedIndex = 2) Then
                                         mFormateo.Formatear(Resultados.ListaTextos(0).CitaToString(True, False), cFormatoTexto.eTipoLinea.Titulo_lectura, txtDatos.RichTextBox1)
                                     Else
                                         mFormateo.Formatear(Resultados.ListaTextos(0).CitaToString(False, False), cFormatoTexto.eTipoLinea.Titulo_lectura, txtDatos.RichTextBox1)
@@ -666,7 +664,7 @@ Public Class frmMain
 
                                     mFormateo.Formatear(Resultados.ListaTextos(0).VersiculosToString(False, True, chkSepararVersiculos.Checked), cFormatoTexto.eTipoLinea.Suelto, txtDatos.RichTextBox1)
                                 End If
-                                PrimeraBibla = False
+                                PrimeraBiblia = False
                             End If
                         Next
                     ElseIf RespuestaLibro = 67 Then
@@ -680,23 +678,23 @@ Public Class frmMain
     End Sub
 
     Private Sub GuardarLista(ByVal Lista As ListBox)
-        Dim sFuente As String
+        Dim sFichero As String
         If Lista.Items.Count = 0 Then
             MsgBox(cTraducir.g_obj.Traducir("ListVacia", "La Lista de textos esta vacia"), MsgBoxStyle.Information, cTraducir.g_obj.Traducir("SaveList", "Guardar Lista de Textos"))
             Exit Sub
         End If
 
-        sFuente = InputBox(cTraducir.g_obj.Traducir("InputNameFich", "Introduzca el nombre del archivo a guardar.") & vbCrLf & _
+        sFichero = InputBox(cTraducir.g_obj.Traducir("InputNameFich", "Introduzca el nombre del archivo a guardar.") & vbCrLf & _
                            cTraducir.g_obj.Traducir("IfExitReplace", "Si ya existe se reemplazará."), cTraducir.g_obj.Traducir("SaveList", "Guardar Lista de Textos"))
 
-        If sFuente.Length = 0 Then
+        If sFichero.Length = 0 Then
             MsgBox("La Lista No Ha Sido Guardada", MsgBoxStyle.Critical, "Guardar Lista")
             Exit Sub
         End If
 
-        sFuente = System.IO.Path.Combine(Ruta.ListasPersonales, sFuente & ".txt")
+        sFichero = System.IO.Path.Combine(Ruta.ListasPersonales, sFichero & ".txt")
         'Creamos el fichero
-        Using fFichero As New IO.StreamWriter(sFuente, False)
+        Using fFichero As New IO.StreamWriter(sFichero, False)
             For Each Versiculo As ListItem In Lista.Items
                 fFichero.WriteLine(Versiculo.Valor)
             Next

@@ -30,13 +30,13 @@ Public Class frmPerfiles
     Private Sub CargarBibliasPerfil(ByVal PathPerfil As String)
         Dim lvItem As ListViewItem
         Dim tPerfil As New cPerfil(PathPerfil, Me.mMotorBiblia)
-        Dim where As cPerfil.ItemPerfil
+        Dim itemp As cPerfil.ItemPerfil
         Me.lvwBiblias.Items.Clear()
-        For Each where In tPerfil.IndicePerfil
-            lvItem = New ListViewItem(Me.mMotorBiblia.Biblia(where.Index).BibliaClave)
-            lvItem.SubItems.Add(Me.mMotorBiblia.Biblia(where.Index).BibliaNombre)
-            lvItem.SubItems.Add(where.Index.ToString)
-            lvItem.Checked = where.Marcado
+        For Each itemp In tPerfil.IndicePerfil
+            lvItem = New ListViewItem(Me.mMotorBiblia.Biblia(itemp.Index).BibliaClave)
+            lvItem.SubItems.Add(Me.mMotorBiblia.Biblia(itemp.Index).BibliaNombre)
+            lvItem.SubItems.Add(itemp.Index.ToString)
+            lvItem.Checked = itemp.Marcado
             Me.lvwBiblias.Items.Add(lvItem)
         Next
         Me.lvwBiblias.AutoResizeColumn(0, ColumnHeaderAutoResizeStyle.ColumnContent)
@@ -141,8 +141,7 @@ Public Class frmPerfiles
 
     Private Sub lvwBiblias_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvwBiblias.KeyDown
         If e.Control Then
-            Dim tecla = e.KeyCode
-            Select Case tecla
+            Select Case e.KeyCode
                 Case Keys.Up
                     Me.ElementoArriba()
                     e.Handled = True
@@ -159,7 +158,7 @@ Public Class frmPerfiles
         End If
     End Sub
 
-    Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalir.Click
+    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub
 
