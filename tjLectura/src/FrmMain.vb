@@ -62,15 +62,15 @@ Public Class FrmMain
     End Sub
 
     Private Sub GrabarConfiguracion()
-        Dim cFormatoTexto As New cFormatoTexto
+        Dim objFormatoTexto As New cFormatoTexto
 
         Try
             'Tamaños y posiciones y Ultima Lectura
-            cFormatoTexto.Top = Me.Top
-            cFormatoTexto.Left = Me.Left
-            cFormatoTexto.Width = Me.Size.Width
-            cFormatoTexto.Height = Me.Size.Height
-            cFormatoTexto.onGuardarConfig()
+            objFormatoTexto.Top = Me.Top
+            objFormatoTexto.Left = Me.Left
+            objFormatoTexto.Width = Me.Size.Width
+            objFormatoTexto.Height = Me.Size.Height
+            objFormatoTexto.onGuardarConfig()
             'Grabo Ultimo dia leido
             GrabarUltimoDia()
         Catch ex As Exception
@@ -79,20 +79,20 @@ Public Class FrmMain
     End Sub
 
     Private Sub GrabarUltimoDia()
-        Dim cFormatoTexto As New cFormatoTexto
+        Dim objFormatoTexto As New cFormatoTexto
         Try
 
             Select Case cbLectura.SelectedIndex
                 Case 0
-                    cFormatoTexto.DiaCronologica = CInt(txtNSemana.Text)
+                    objFormatoTexto.DiaCronologica = CInt(txtNSemana.Text)
                 Case 1
-                    cFormatoTexto.DiaCompleta = CInt(txtNSemana.Text)
+                    objFormatoTexto.DiaCompleta = CInt(txtNSemana.Text)
                 Case 2
-                    cFormatoTexto.DiaHebreas = CInt(txtNSemana.Text)
+                    objFormatoTexto.DiaHebreas = CInt(txtNSemana.Text)
                 Case 3
-                    cFormatoTexto.DiaCristianas = CInt(txtNSemana.Text)
+                    objFormatoTexto.DiaCristianas = CInt(txtNSemana.Text)
             End Select
-            cFormatoTexto.onGuardarConfig()
+            objFormatoTexto.onGuardarConfig()
         Catch ex As Exception
             MsgBox("GrabarUltimoDia: " & ex.ToString)
         End Try
@@ -364,7 +364,7 @@ Public Class FrmMain
     Private Sub BotonLectura()
         Dim Params As String = String.Empty
 
-        If lvwActual.Items.Count = "0" Then Return
+        If lvwActual.Items.Count = 0 Then Return
 
         For Each litem As ListViewItem In lvwActual.Items
             If litem.SubItems.Count = (lvwActual.Columns.Count) Then

@@ -2,9 +2,9 @@ Imports System.Windows.Forms
 Imports System.IO
 
 ''' <summary>
-'''  Formato del Texto que Almacena 7Lo Siguiente
+'''  Formato del Texto que Almacena Lo Siguiente
 ''' *Fuente: Nombre de la Fuente
-''' *TamaÒo: 
+''' *Tamaño: 
 ''' *Color: Color de la letra
 ''' *Negrita: si No
 ''' *Cursiva: si No

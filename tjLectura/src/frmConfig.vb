@@ -10,7 +10,7 @@ Public Class frmConfig
     Private m_objFormatoTexto As cFormatoTexto
 
 
-#Region " C¢digo generado por el Diseñador de Windows Forms "
+#Region " Código generado por el Diseñador de Windows Forms "
 
     Public Sub New()
         MyBase.New()
@@ -24,7 +24,7 @@ Public Class frmConfig
 
 #End Region
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objFuentesInstaladas As New Drawing.Text.InstalledFontCollection()
 
         'Cargar Configuracion de Formatos de Texto
