@@ -272,7 +272,7 @@ Partial Public Class frmMain
         Try
             If Not IO.File.Exists(NombreFichero) Then Return Nothing
             Dim _Icono As System.Drawing.Icon = System.Drawing.Icon.ExtractAssociatedIcon(NombreFichero)
-            Return If(_Icono Is Nothing, Nothing, _Icono)
+            Return _Icono
         Catch exc As Exception
             Return Nothing
         End Try
@@ -284,11 +284,11 @@ Partial Public Class frmMain
         Call SendMessage(Me.Handle, WM_SYSCOMMAND, MOUSE_MOVE, 0)
     End Sub
 
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
         If e.Button = System.Windows.Forms.MouseButtons.Left Then moverForm()
     End Sub
 
-    Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         'Cuando se activa el formulario no se ve transparente
         If Me.Opacity < 1 Then Me.Opacity = 1
     End Sub
@@ -512,7 +512,7 @@ Partial Public Class frmMain
 
     Private Sub GrabaFichero()
         If File.Exists(m_FicheroMENUini) Then File.Delete(m_FicheroMENUini)
-        Dim _Leer As System.IO.StreamWriter = System.IO.File.CreateText(m_FicheroMENUini)
+        Dim _Escribir As System.IO.StreamWriter = System.IO.File.CreateText(m_FicheroMENUini)
         Dim Datos As String
         Dim ProgramaEjecutable As String
         Dim rutaImagen As String
@@ -524,10 +524,10 @@ Partial Public Class frmMain
             Datos = _Datos.Titulo & "·" & _Datos.Descripcion & "·" & ProgramaEjecutable & "·" & _Datos.Parametros & "·" & _
                 _Datos.ParametrosAutomaticos & "·" & rutaImagen & "·" & _Datos.Separador & "·" & _Datos.EjecutarAutomatico & "·" & _
                 CStr(CInt(_Datos.TipoBoton))
-            _Leer.WriteLine(Datos)
+            _Escribir.WriteLine(Datos)
         Next
-        _Leer.Flush() : _Leer.Close()
-        _Leer = Nothing
+        _Escribir.Flush() : _Escribir.Close()
+        _Escribir = Nothing
     End Sub
 
 #End Region

@@ -83,7 +83,7 @@ Public Class frmOrdenarBotones
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbajo.Click
+    Private Sub btnAbajo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbajo.Click
         ElementoAbajo(lvwElementos)
     End Sub
 
@@ -151,7 +151,7 @@ Public Class frmOrdenarBotones
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArriba.Click
+    Private Sub btnArriba_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArriba.Click
         ElementoArriba(lvwElementos)
     End Sub
 
