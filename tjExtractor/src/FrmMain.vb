@@ -195,23 +195,23 @@ Public Class FrmMain
                             AñadirComentario(g_obj.Traducir("NoText", "No hay Textos. Proceso Concluido"))
                         End If
                     Case 1 'De la Biblia-Online
-                        Dim IdiomasNecesario As cIdiomas.eIdioma
+                        Dim IdiomaNecesario As cIdiomas.eIdioma
                         Select Case cbIdiomas.SelectedIndex
                             Case 1
-                                IdiomasNecesario = cIdiomas.eIdioma.Ingles
+                                IdiomaNecesario = cIdiomas.eIdioma.Ingles
                             Case 2
-                                IdiomasNecesario = cIdiomas.eIdioma.Frances
+                                IdiomaNecesario = cIdiomas.eIdioma.Frances
                             Case 3
-                                IdiomasNecesario = cIdiomas.eIdioma.Portugues
+                                IdiomaNecesario = cIdiomas.eIdioma.Portugues
                             Case 4
-                                IdiomasNecesario = cIdiomas.eIdioma.Aleman
+                                IdiomaNecesario = cIdiomas.eIdioma.Aleman
                             Case 5
-                                IdiomasNecesario = cIdiomas.eIdioma.Italiano
+                                IdiomaNecesario = cIdiomas.eIdioma.Italiano
                             Case Else
-                                IdiomasNecesario = cIdiomas.eIdioma.Español
+                                IdiomaNecesario = cIdiomas.eIdioma.Español
                         End Select
                         AñadirComentario("Buscando Textos en Biblia On-line y en la cache local")
-                        ExtraerListaCompleta(True, IdiomasNecesario, Path)
+                        ExtraerListaCompleta(True, IdiomaNecesario, Path)
 
                     Case 3 'De la Biblia tjBiblos
                         If cbIdiomas.SelectedIndex = -1 Then
@@ -302,7 +302,7 @@ Public Class FrmMain
     End Sub
 #End Region
 
-#Region "Cargar Formualario"
+#Region "Cargar Formulario"
     Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Cargar las semanas disponibles
         Dim Hoy As Date = Date.Now.AddDays(-14)
