@@ -14,7 +14,7 @@ Public Class frmConfig
     End Sub
 
     Private m_objFormatoTexto As cFormatoTexto
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConfig_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objFonts As System.Drawing.Text.InstalledFontCollection
         Dim acFonts() As System.Drawing.FontFamily
         Dim c As Integer
@@ -58,7 +58,7 @@ Public Class frmConfig
         ActualizarDatosPantalla()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor_Texto.Click
+    Private Sub btnColor_Texto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor_Texto.Click
         ColorDialog1.Color = txtColor_Texto.BackColor
         ColorDialog1.ShowDialog()
         txtColor_Texto.BackColor = ColorDialog1.Color

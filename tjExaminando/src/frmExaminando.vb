@@ -13,7 +13,7 @@ Public Class frmExaminando
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmExaminando_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim pConfig As New tjUtilPack.ConfigXml(cFormatoTexto.NombreFichConfig)
         Dim posTop As Integer = pConfig.GetValue("Form", "Top", 0)
         Dim posLeft As Integer = pConfig.GetValue("Form", "Left", 0)
@@ -60,27 +60,27 @@ Public Class frmExaminando
                 strBuscadia = m & fecha.Day
             End If
 
-            Dim s As IO.StreamReader = New IO.StreamReader(System.IO.Path.Combine(tjUtilPack.Ruta.DatosVarios, fecha.Year & ".txt"), System.Text.Encoding.Default)
-            Dim linea As String = s.ReadLine()
+            Dim Lector As IO.StreamReader = New IO.StreamReader(System.IO.Path.Combine(tjUtilPack.Ruta.DatosVarios, fecha.Year & ".txt"), System.Text.Encoding.Default)
+            Dim linea As String = Lector.ReadLine()
 
-            Dim vlinea() As String
-            vlinea = linea.Split("@")
-            lbAño.Text = vlinea(0)
-            lbTextoDelAño.Text = vlinea(1) & vbNewLine & vlinea(2)
+            Dim Campos() As String
+            Campos = linea.Split("@")
+            lbAño.Text = Campos(0)
+            lbTextoDelAño.Text = Campos(1) & vbNewLine & Campos(2)
 
             lbTexto.Text = ""
             lbComentario.Text = ""
 
             Do Until (linea Is Nothing)
                 If linea.StartsWith(strBuscadia) Then
-                    vlinea = linea.Split("@")
-                    lbTexto.Text = vlinea(1) & vbNewLine & vbNewLine
-                    lbComentario.Text = vlinea(2)
+                    Campos = linea.Split("@")
+                    lbTexto.Text = Campos(1) & vbNewLine & vbNewLine
+                    lbComentario.Text = Campos(2)
                     Exit Do
                 End If
-                linea = s.ReadLine
+                linea = Lector.ReadLine
             Loop
-            s.Close()
+            Lector.Close()
 
             Dim formato As New cFormatoTexto()
             formato.Configurar_TextoDelDia(lbTexto, FlowLayoutPanel1)
@@ -92,7 +92,7 @@ Public Class frmExaminando
     End Sub
 
 
-    Private Sub dpFecha_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dpFecha.DateChanged
+    Private Sub dpFecha_DateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dpFecha.DateChanged
         Leetexto()
     End Sub
 
