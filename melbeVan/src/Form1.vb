@@ -40,11 +40,11 @@ Public Class Form1
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        AddHandler btnExpandir.Click, AddressOf Button1_Click
+        AddHandler btnExpandir.Click, AddressOf btnExpandir_Click
         Me.ContextMenu = ContextMenu1
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExpandir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Using dlg As New frmConfig
             dlg.Owner = Me
             dlg.ShowDialog()
@@ -82,40 +82,40 @@ Public Class Form1
         Dim acumulado As TimeSpan
         Dim objStringFormat As StringFormat
         Dim estilo As System.Drawing.FontStyle
-        Dim isnull As Boolean = False
+        Dim TiempoAgotado As Boolean = False
         Try
-            Dim proc As String
+            Dim strTexto As String
             If m_Tipo = eTipo.Cronometro Then
                 Dim ahora As Date = DateTime.Now
                 Dim diferencia As TimeSpan = ahora.Subtract(m_Inicio)
                 acumulado = diferencia.Add(m_Acumulado)
                 If acumulado.Hours > 0 Then
-                    proc = acumulado.Hours.ToString() + ":" + acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
+                    strTexto = acumulado.Hours.ToString() + ":" + acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
                 Else
-                    proc = acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
+                    strTexto = acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
                 End If
             ElseIf m_Tipo = eTipo.CuentaAtras Then
                 Dim ahora As Date = DateTime.Now
                 Dim diferencia As TimeSpan = ahora.Subtract(m_Inicio)
                 acumulado = diferencia.Add(m_Acumulado)
                 If acumulado >= m_Marca Then
-                    isnull = True
+                    TiempoAgotado = True
                     acumulado = acumulado.Subtract(m_Marca)
                 Else
                     acumulado = m_Marca.Subtract(acumulado)
                 End If
                 If acumulado.Hours > 0 Then
-                    proc = acumulado.Hours.ToString() + ":" + acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
+                    strTexto = acumulado.Hours.ToString() + ":" + acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
                 Else
-                    proc = acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
+                    strTexto = acumulado.Minutes.ToString("00") + ":" + acumulado.Seconds.ToString("00")
                 End If
             Else
                 Dim ahora As Date = DateTime.Now
-                proc = ahora.ToString("HH:mm:ss")
+                strTexto = ahora.ToString("HH:mm:ss")
             End If
             'Obtenemos el tamaño adecuado para la fuente porque pueden entrar muchos caracteres
             Dim fontsize As Integer = 288
-            Dim sizeF As SizeF
+            Dim TamañoTexto As SizeF
             Dim rellenado As Integer
             Dim lineas As Integer
 
@@ -126,8 +126,8 @@ Public Class Form1
             objStringFormat.Trimming = StringTrimming.Word
             While (fontsize >= 6)
                 Fuente = New Font("Arial", fontsize, estilo, GraphicsUnit.Pixel)
-                sizeF = m_Lienzo.MeasureString(proc, Fuente, New SizeF(Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width, Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height), objStringFormat, rellenado, lineas)
-                If (lineas = 1 AndAlso rellenado = proc.Length AndAlso sizeF.Width <= Label1.ClientSize.Width AndAlso sizeF.Height <= Label1.ClientSize.Height) Then
+                TamañoTexto = m_Lienzo.MeasureString(strTexto, Fuente, New SizeF(Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width, Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height), objStringFormat, rellenado, lineas)
+                If (lineas = 1 AndAlso rellenado = strTexto.Length AndAlso TamañoTexto.Width <= Label1.ClientSize.Width AndAlso TamañoTexto.Height <= Label1.ClientSize.Height) Then
                     Exit While
                 End If
                 Fuente.Dispose()
@@ -135,10 +135,10 @@ Public Class Form1
                 fontsize -= 2
             End While
             lienzo2.FillRectangle(New SolidBrush(Label1.BackColor), Label1.ClientRectangle)
-            If (Not (m_Marca = New TimeSpan(0)) AndAlso (m_Marca < acumulado OrElse isnull = True)) Then
-                lienzo2.DrawString(proc, Fuente, New SolidBrush(Color.Red), New RectangleF(0, 0, Label1.ClientSize.Width, Label1.ClientSize.Height), objStringFormat)
+            If (Not (m_Marca = New TimeSpan(0)) AndAlso (m_Marca < acumulado OrElse TiempoAgotado = True)) Then
+                lienzo2.DrawString(strTexto, Fuente, New SolidBrush(Color.Red), New RectangleF(0, 0, Label1.ClientSize.Width, Label1.ClientSize.Height), objStringFormat)
             Else
-                lienzo2.DrawString(proc, Fuente, New SolidBrush(Color.Black), New RectangleF(0, 0, Label1.ClientSize.Width, Label1.ClientSize.Height), objStringFormat)
+                lienzo2.DrawString(strTexto, Fuente, New SolidBrush(Color.Black), New RectangleF(0, 0, Label1.ClientSize.Width, Label1.ClientSize.Height), objStringFormat)
             End If
             m_Lienzo.Dispose()
             m_Lienzo = Nothing
