@@ -60,18 +60,18 @@ Public Class cFormatoTexto
     End Sub
 
     Public Sub Configurar(ByVal ControlTextBox As TextBox)
-        Dim _fontso As FontStyle
+        Dim _estilo As FontStyle
         If Negrita Then
-            _fontso = Bold
+            _estilo = Bold
         End If
         If Cursiva Then
-            _fontso = _fontso Or Italic
+            _estilo = _estilo Or Italic
         End If
         If Subrayado Then
-            _fontso = _fontso Or Underline
+            _estilo = _estilo Or Underline
         End If
 
-        ControlTextBox.Font = New Font(Fuente, CSng(Tamaño), _fontso)
+        ControlTextBox.Font = New Font(Fuente, CSng(Tamaño), _estilo)
         ControlTextBox.ForeColor = Color
         ControlTextBox.BackColor = ColorFondo
 

@@ -10,9 +10,9 @@ Public Class frmConfig
 
     'private members
     Private m_objFormatoTexto As cFormatoTexto
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objFont As System.Drawing.Text.InstalledFontCollection
-        Dim m_Tamaño As Integer
+        Dim Tamaño As Integer
         Dim objFamily() As FontFamily
         Dim I As Integer
 
@@ -26,8 +26,8 @@ Public Class frmConfig
             .SelectedIndex = 1
         End With
         With cbTamaño
-            For m_Tamaño = 6 To 72
-                .Items.Add(m_Tamaño.ToString)
+            For Tamaño = 6 To 72
+                .Items.Add(Tamaño.ToString)
             Next
             .SelectedIndex = 2
         End With
