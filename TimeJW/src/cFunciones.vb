@@ -141,7 +141,7 @@ Public Class cFunciones
     '     E:\BIBLIOTECAS\INFORMES\Usuario_2006_2007.txt
     Public Shared Function Informe_Leer(ByVal Usuario_AñoServicio As String) As Boolean
         Dim StreamReader As System.IO.StreamReader
-        Dim NumFichero As Integer
+        Dim NumDia As Integer
         Dim Linea As String
         Dim Datos() As String
         Dim Fila As Integer
@@ -149,35 +149,35 @@ Public Class cFunciones
             If Not System.IO.File.Exists(System.IO.Path.Combine(tjUtilPack.Ruta.Informes, Usuario_AñoServicio & ".txt")) Then Exit Try
 
             StreamReader = New System.IO.StreamReader(System.IO.Path.Combine(tjUtilPack.Ruta.Informes, Usuario_AñoServicio & ".txt"))
-            NumFichero = -1
+            NumDia = -1
             Linea = StreamReader.ReadLine()
             While Not Linea Is Nothing
                 Datos = Linea.Split("·"c)
-                NumFichero += 1
+                NumDia += 1
                 'Fecha      yyyyMMdd
-                m_Informe(NumFichero).Fecha = Date.ParseExact(Datos(0), "yyyyMMdd", Nothing)
+                m_Informe(NumDia).Fecha = Date.ParseExact(Datos(0), "yyyyMMdd", Nothing)
 
-                m_Informe(NumFichero).Horas = Datos(1)
-                m_Informe(NumFichero).Minutos = Datos(2)
-                m_Informe(NumFichero).RS_Revistas = Datos(3)
-                m_Informe(NumFichero).Revisitas = Datos(4)
-                m_Informe(NumFichero).Libros = Datos(5)
-                m_Informe(NumFichero).Folletos = Datos(6)
-                m_Informe(NumFichero).Estudio = Datos(7)
-                m_Informe(NumFichero).Tratados = Datos(8)
-                m_Informe(NumFichero).Obser1 = Datos(9)
-                m_Informe(NumFichero).Libre1 = Datos(10)
-                m_Informe(NumFichero).Libre2 = Datos(11)
-                m_Informe(NumFichero).Libre3 = Datos(12)
-                m_Informe(NumFichero).Libre4 = Datos(13)
-                m_Informe(NumFichero).Libre5 = Datos(14)
+                m_Informe(NumDia).Horas = Datos(1)
+                m_Informe(NumDia).Minutos = Datos(2)
+                m_Informe(NumDia).RS_Revistas = Datos(3)
+                m_Informe(NumDia).Revisitas = Datos(4)
+                m_Informe(NumDia).Libros = Datos(5)
+                m_Informe(NumDia).Folletos = Datos(6)
+                m_Informe(NumDia).Estudio = Datos(7)
+                m_Informe(NumDia).Tratados = Datos(8)
+                m_Informe(NumDia).Obser1 = Datos(9)
+                m_Informe(NumDia).Libre1 = Datos(10)
+                m_Informe(NumDia).Libre2 = Datos(11)
+                m_Informe(NumDia).Libre3 = Datos(12)
+                m_Informe(NumDia).Libre4 = Datos(13)
+                m_Informe(NumDia).Libre5 = Datos(14)
 
                 Linea = StreamReader.ReadLine()
             End While
             StreamReader.Close()
             Informe_Leer = True
             'Si es necesario rellena la tabla con registros vacios
-            For Fila = NumFichero + 1 To 366
+            For Fila = NumDia + 1 To 366
                 m_Informe(Fila).Fecha = Nothing
                 m_Informe(Fila).Horas = ""
                 m_Informe(Fila).Minutos = ""

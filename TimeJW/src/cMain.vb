@@ -47,22 +47,22 @@ Public Class cMain
     Public Shared Sub Main()
         Dim FormPpal As New frmInicioSesion
         Dim Ini As ConfigXml
-        Dim Valor1 As Integer
-        Dim Valor2 As Integer
-        Dim Valor3 As Integer
-        Dim Valor4 As Integer
+        Dim Arriba As Integer
+        Dim Izquierda As Integer
+        Dim Alto As Integer
+        Dim Ancho As Integer
 
         Ini = New ConfigXml(cFormatoTexto.NombreFichConfig)
 
-        Valor1 = Ini.GetValue("Form", "Top", 0)
-        Valor2 = Ini.GetValue("Form", "Left", 0)
-        Valor3 = Ini.GetValue("Form", "Height", 0)
-        Valor4 = Ini.GetValue("Form", "Width", 0)
+        Arriba = Ini.GetValue("Form", "Top", 0)
+        Izquierda = Ini.GetValue("Form", "Left", 0)
+        Alto = Ini.GetValue("Form", "Height", 0)
+        Ancho = Ini.GetValue("Form", "Width", 0)
         Ini = Nothing
-        If Valor4 > 0 Then
-            FormPpal.Top = Valor1
-            FormPpal.Left = Valor2
-            FormPpal.Size = New Size(Valor4, Valor3)
+        If Ancho > 0 Then
+            FormPpal.Top = Arriba
+            FormPpal.Left = Izquierda
+            FormPpal.Size = New Size(Ancho, Alto)
         End If
 
         FormPpal.ShowDialog()

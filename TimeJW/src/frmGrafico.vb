@@ -12,38 +12,38 @@ Public Class frmGrafico
 
 #Region " Eventos "
 
-    Private Sub Principal_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub frmGrafico_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
-        Dim j As Graphics = e.Graphics
-        Dim c As New Pen(Color.Black, 1)
-        Dim ce As New SolidBrush(Color.Gray)
-        Dim f As New Font("Arial", 12, FontStyle.Bold)
-        Dim bb As New Rectangle(40, 40, 200, 100)
-        Dim r As New Rectangle(40, 70, 200, 100)
-        Dim re As New Rectangle(40, 90, 200, 30)
-        j.FillRectangle(ce, re)
-        j.FillEllipse(ce, r)
+        Dim Lienzo As Graphics = e.Graphics
+        Dim Lapiz As New Pen(Color.Black, 1)
+        Dim Brocha As New SolidBrush(Color.Gray)
+        Dim Fuente As New Font("Arial", 12, FontStyle.Bold)
+        Dim RectTarta As New Rectangle(40, 40, 200, 100)
+        Dim RectElipse As New Rectangle(40, 70, 200, 100)
+        Dim RectBase As New Rectangle(40, 90, 200, 30)
+        Lienzo.FillRectangle(Brocha, RectBase)
+        Lienzo.FillEllipse(Brocha, RectElipse)
 
-        ce.Color = Color.Blue
-        j.FillPie(ce, bb, 0, 45)
+        Brocha.Color = Color.Blue
+        Lienzo.FillPie(Brocha, RectTarta, 0, 45)
 
-        ce.Color = Color.Goldenrod
-        j.FillPie(ce, bb, 45, 30)
+        Brocha.Color = Color.Goldenrod
+        Lienzo.FillPie(Brocha, RectTarta, 45, 30)
 
-        ce.Color = Color.Red
-        j.FillPie(ce, bb, 75, 120)
+        Brocha.Color = Color.Red
+        Lienzo.FillPie(Brocha, RectTarta, 75, 120)
 
-        ce.Color = Color.LimeGreen
-        j.FillPie(ce, bb, 195, 165)
+        Brocha.Color = Color.LimeGreen
+        Lienzo.FillPie(Brocha, RectTarta, 195, 165)
 
-        ce.Color = Color.White
-        j.DrawString("1ª Opción", f, ce, 150, 110)
-        j.DrawString("2ª Opción", f, ce, 180, 95)
-        j.DrawString("3ª Opción", f, ce, 120, 60)
-        j.DrawString("4ª Opción", f, ce, 45, 90)
-        c.Dispose()
-        ce.Dispose()
-        f.Dispose()
+        Brocha.Color = Color.White
+        Lienzo.DrawString("1ª Opción", Fuente, Brocha, 150, 110)
+        Lienzo.DrawString("2ª Opción", Fuente, Brocha, 180, 95)
+        Lienzo.DrawString("3ª Opción", Fuente, Brocha, 120, 60)
+        Lienzo.DrawString("4ª Opción", Fuente, Brocha, 45, 90)
+        Lapiz.Dispose()
+        Brocha.Dispose()
+        Fuente.Dispose()
 
     End Sub
 
