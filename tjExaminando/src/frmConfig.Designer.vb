@@ -115,8 +115,8 @@ Partial Class frmConfig
         '
         'OpenDialogo
         '
-        Me.OpenDialogo.Filter = "OBRETIX Library|wtlib.exe|Todos los Archivos|*.*"
-        Me.OpenDialogo.Title = "Ruta del OBRETIX Library"
+        Me.OpenDialogo.Filter = "WT Library|wtlib.exe|Todos los Archivos|*.*"
+        Me.OpenDialogo.Title = "Ruta del WT Library"
         '
         'GroupBox3
         '
