@@ -577,7 +577,7 @@ Partial Public Class frmMain
                 _SoloImagen = Settings.MyConfiguracion.BotonSoloImagen : _SinBorde = Settings.MyConfiguracion.BotonSinBorde
                 For Each ctrl As Control In FlowLayoutPanel1.Controls
                     'Pone el mismo tamaño a todos los botones
-                    ctrl.Size = CType(New Point(_Ancho, _Alto), Size)
+                    ctrl.Size = New Size(_Ancho, _Alto)
                     'Ponle las imágenes apropiadas
                     If TypeOf ctrl Is Button Then
                         If _SoloImagen AndAlso DirectCast(ctrl, Button).Image IsNot Nothing Then
