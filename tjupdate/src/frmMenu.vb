@@ -60,7 +60,7 @@ Public Class frmMenu
 
         cbGrupo.SelectedIndex = 0
 
-        If Environment.CommandLine.Length > 0 AndAlso Desantendido() = True Then
+        If Environment.CommandLine.Length > 0 AndAlso Desatendido() = True Then
             Application.Exit()
             Exit Sub
         End If
@@ -69,7 +69,7 @@ Public Class frmMenu
 
     End Sub
 
-    Private Function Desantendido() As Boolean
+    Private Function Desatendido() As Boolean
 
         Dim Idioma As String = String.Empty
         Dim lstGrupos As New List(Of String)
@@ -117,7 +117,7 @@ Public Class frmMenu
             End If
 
 
-            Desantendido = True
+            Desatendido = True
         Catch ex As Exception
 
         End Try
